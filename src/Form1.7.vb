@@ -273,7 +273,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub DataGridView6_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView6_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView6.CellClick
         ' Row indexes of DataGridView6 are used directly as ListBox8 indexes to fill the default
         ' search text.
         Dim sn As String = InputBox("搜尋歌曲:", "搜尋", ListBox8.Items.Item(e.RowIndex))
@@ -387,7 +387,7 @@ Partial Public Class Form1
         Label33.BackColor = Color.Gray
     End Sub
 
-    Private Sub Label33_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Label33_Click(sender As System.Object, e As System.EventArgs) Handles Label33.Click
         DataGridView7.Visible = True
         DataGridView6.Visible = False
         DataGridView7.Width = 768
@@ -398,7 +398,7 @@ Partial Public Class Form1
         Label30.BackColor = Color.Gray
     End Sub
 
-    Private Sub LinkLabel2_MouseClick1(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub LinkLabel2_MouseClick1(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles LinkLabel2.MouseClick
         ContextMenuStrip2.Show(e.X + LinkLabel2.Left + player.Left, e.Y + LinkLabel2.Top + player.Top + player.Top - 15)
     End Sub
 End Class

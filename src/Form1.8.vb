@@ -9,7 +9,7 @@ Partial Public Class Form1
     Friend WithEvents notice As System.Windows.Forms.Label
     Friend WithEvents Timer11 As System.Windows.Forms.Timer
 
-    Private Sub al_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub al_del_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles al_del.Click
         '刪除封面
         Dim splitstr() As String
         Dim str As String
@@ -35,7 +35,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub al_seach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub al_seach_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles al_seach.Click
         '搜尋封面
         Dim t1, str As String
         Dim splitstr() As String
@@ -75,7 +75,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Timer11_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer11_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer11.Tick
         ' Disabling the timer here makes each flash show only once.
         notice.Visible = False
         Timer11.Enabled = False
@@ -90,7 +90,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles edit.Click
         Dim FILE_NAME As String = Environ("APPDATA") & "\Music Plaza\" & "folder list.txt"
         Dim TextLine As String
         Dim delpath() As String
@@ -129,7 +129,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub DataGridView7_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView7_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView7.CellClick
 
         ' e.RowIndex must be a valid index into ListBox9. A cancelled or blank input leaves
         ' everything unchanged.

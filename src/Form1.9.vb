@@ -171,7 +171,7 @@ Partial Public Class Form1
     Private Sub PictureBox15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
-    Private Sub PictureBox16_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox16_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox16.Click
         ' gn.Text holds the guide page, "1" to "7". Pages 2 to 7 show g2 to g7.
         Select Case gn.Text
             Case "1"
@@ -199,7 +199,7 @@ Partial Public Class Form1
                 PictureBox16.Visible = False
         End Select
     End Sub
-    Private Sub PictureBox17_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox17_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox17.Click
         ' Any text other than "normal" switches to normal, so the mode always ends as one of the
         ' two values.
         If ptype.Text = "normal" Then
@@ -210,7 +210,7 @@ Partial Public Class Form1
             ptype.Text = "normal"
         End If
     End Sub
-    Private Sub Timer12_Tick(sender As System.Object, e As System.EventArgs)
+    Private Sub Timer12_Tick(sender As System.Object, e As System.EventArgs) Handles Timer12.Tick
         dtime += 1
         ' Remaining percent divided by the rate per tick. A progress value of 0 gives Single
         ' infinity, not an exception. For example, 50 after 10 ticks gives 50 / 5000 = 0.01.
@@ -233,7 +233,7 @@ Partial Public Class Form1
             Label35.Text = Mid(spdM, 1, 3) & " MB/S"
         End If
     End Sub
-    Private Sub PictureBox18_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub PictureBox18_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox18.Click
         ' Hide keeps this form loaded, so its fields and picture state remain while the
         ' mini-player is shown.
         Me.Hide()

@@ -57,6 +57,8 @@ Partial Public Class Form1
 
         Dim icount As Integer = 0
 
+        web = New Net.WebClient
+        download = New Net.WebClient
         AxWindowsMediaPlayer1.settings.volume = TrackBar1.Value
         WebBrowser2.Navigate("http://www.google.com")
 
@@ -70,9 +72,20 @@ Partial Public Class Form1
         Label30.BackColor = Color.Black
         Label33.BackColor = Color.Gray
 
+        ' Chart rows are ListBox8 and ListBox9 indexes.
+        For icount = 0 To ListBox8.Items.Count - 1
+            DataGridView6.Rows.Add(ListBox8.Items(icount))
+        Next
+        For icount = 0 To ListBox9.Items.Count - 1
+            DataGridView7.Rows.Add(ListBox9.Items(icount))
+        Next
+
         ' Reads the current class style and ORs in the drop shadow bit so the other style bits are
         ' kept. It changes the window class, not just this one form.
-        SetClassLong(Me.Handle, GCL_STYLE, GetClassLong(Me.Handle, GCL_STYLE) Or CS_DROPSHADOW)
+        Try
+            SetClassLong(Me.Handle, GCL_STYLE, GetClassLong(Me.Handle, GCL_STYLE) Or CS_DROPSHADOW)
+        Catch
+        End Try
 
         Label2.BackColor = Color.Black
         Label2.ForeColor = Color.White
@@ -96,6 +109,7 @@ Partial Public Class Form1
 
             My.Computer.FileSystem.CreateDirectory(Environ("APPDATA") & "\Music Plaza\")
             My.Computer.FileSystem.CreateDirectory(Environ("APPDATA") & "\Music Plaza\lyrics\")
+            My.Computer.FileSystem.CreateDirectory(Environ("APPDATA") & "\Music Plaza\playlist\")
 
             My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\setting.txt", Environ("SYSTEMDRIVE") & "\Music Plaza", False)
 
@@ -547,6 +561,70 @@ Partial Public Class Form1
             End Try
 
         End If
+
+    End Sub
+
+    Private Sub web_DownloadDataCompleted(ByVal sender As Object, ByVal e As DownloadDataCompletedEventArgs) Handles web.DownloadDataCompleted
+
+        Try
+            ' Same page shape as the charts' search: only pieces 1, 3, 5 ... are read, and
+            ' private results are left out.
+            Dim pieces As String() = Split(Encoding.UTF8.GetString(e.Result), "href=svb5-")
+            For i As Integer = 1 To pieces.Length - 1 Step 2
+                If InStr(pieces(i), "<span class=""notopen"">(非公開)</span>") = 0 Then
+                    Dim id As String = Split(pieces(i), ".html>")(0)
+                    ListBox2.Items.Add("http://www.youmaker.com/video/svb5-" & id & ".html")
+                    Dim ttl As String = Replace(Trim(Split(Split(id & ".html", ".html.")(1), ".html")(0)), "-", " ")
+                    ListBox4.Items.Add(Replace(ttl, " 45 ", "-"))
+                End If
+            Next
+
+            DataGridView1.ColumnCount = 1
+            DataGridView1.Columns(0).Name = "NAME"
+            DataGridView1.Columns(0).Width = DataGridView1.Width - 105
+            For i As Integer = 0 To ListBox4.Items.Count - 1
+                add(ListBox4.Items(i))
+            Next
+            Dim btn As New DataGridViewButtonColumn
+            DataGridView1.Columns.Add(btn)
+            btn.HeaderText = "Click Data"
+            btn.Text = "下載"
+            btn.Name = "btn"
+            btn.UseColumnTextForButtonValue = True
+        Catch ex As Exception
+            MsgBox("無法連接網路.")
+        End Try
+
+        Timer1.[Enabled] = False
+        PictureBox1.Visible = False
+        Label9.Visible = False
+
+    End Sub
+
+    ''' <summary>
+    ''' The song's page names its media file. An idle Form2 (Label1 "wait") takes the song at once;
+    ''' otherwise it waits in ListBox5, ListBox6 and DataGridView4.
+    ''' </summary>
+    Private Sub download_DownloadDataCompleted(ByVal sender As Object, ByVal e As DownloadDataCompletedEventArgs) Handles download.DownloadDataCompleted
+
+        Try
+            Dim page As String = Encoding.UTF8.GetString(e.Result)
+            Dim media As String = Split(Split(page, "<source src=""")(1), """")(0)
+            Dim title As String = ListBox4.Items(index)
+            If Form2.Label1.Text = "wait" Then
+                Form2.Label2.Text = media
+                Form2.Label3.Text = dpath
+                Form2.Label4.Text = title
+                Label16.Text = title
+                Form2.Label1.Text = "start"
+            Else
+                ListBox5.Items.Add(media)
+                ListBox6.Items.Add(title)
+                DataGridView4.Rows.Add(title)
+            End If
+        Catch ex As Exception
+            MsgBox("無法連接網路.")
+        End Try
 
     End Sub
 
