@@ -27,6 +27,7 @@ Module Program
         If Not r.HasChildren Then
             Console.WriteLine(r.ResultState.Status.ToString().ToUpper() & " " & r.FullName)
             If r.ResultState.Status = TestStatus.Failed Then Console.WriteLine(r.Message & vbLf & r.StackTrace)
+            Console.Write(r.Output)
         End If
         For Each c In r.Children : Report(c) : Next
     End Sub
