@@ -32,6 +32,24 @@ Public Class StartTests
         Assert.That(F.home.Visible And Not F.player.Visible)
         Assert.That(F.Label2.BackColor, [Is].EqualTo(Color.Black))
         Assert.That(F.Label3.BackColor, [Is].EqualTo(Color.Transparent))
+        Startup.Click(F.Label22)
+        Assert.That(F.Panel5.Visible And F.Panel6.Visible)
+        Startup.Click(F.Label22)
+        Assert.That(F.Panel5.Visible, [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub DraggingTheTitleMovesTheWindowAndTheTabsLightUpOnHover()
+        Dim start = F.Location
+        Startup.Fire(F.Label1, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+        F.Label1.Capture = True
+        Startup.Fire(F.Label1, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 15, 12, 0))
+        F.Label1.Capture = False
+        Assert.That(F.Location, [Is].EqualTo(New Point(start.X + 5, start.Y + 2)))
+        Startup.Fire(F.Label4, "OnMouseEnter", EventArgs.Empty)
+        Assert.That(F.Label4.ForeColor, [Is].EqualTo(Color.White))
+        Startup.Fire(F.Label4, "OnMouseLeave", EventArgs.Empty)
+        Assert.That(F.Label4.ForeColor, [Is].EqualTo(Color.LightGray))
     End Sub
 
 End Class
