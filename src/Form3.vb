@@ -172,7 +172,8 @@ Public Class Form3
                 ' Keeps the file's folder by dropping the last path segment. "C:\Music\a.mp3"
                 ' gives "C:\Music". A file in a drive root gives "C:" without a trailing
                 ' backslash.
-                Dim folders As String() = Split(file.ToString, "\")
+                ' Paths with "/", as GetFiles gives them under Mono, are split the same way.
+                Dim folders As String() = Split(Replace(file.ToString, "/", "\"), "\")
                 Dim final As String = ""
                 For i = 0 To folders.Length - 3
                     final = final & folders(i).ToString & "\"
