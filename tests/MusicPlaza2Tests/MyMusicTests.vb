@@ -1,0 +1,165 @@
+Imports System.Text
+Imports MP = Music_Plaza_2.Music_Plaza_2_1
+
+<TestFixture>
+Public Class MyMusicTests
+
+    Private ReadOnly Property F As MP.Form1
+        Get
+            Return Startup.F
+        End Get
+    End Property
+
+    Private Shared ReadOnly BIG5 As Encoding = Encoding.GetEncoding("BIG5")
+    Private Shared ReadOnly Data As String = IO.Path.Combine(Startup.AppData, "Music Plaza")
+
+    Private Shared Sub Write(file As String, text As String)
+        IO.File.WriteAllText(IO.Path.Combine(Data, file), text, BIG5)
+    End Sub
+
+    Private Shared Function Rows(grid As DataGridView) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value)).ToArray()
+    End Function
+
+    <Test>
+    Public Sub FoldersAddOneThroughTheDialogAndOpenItsSongs()
+        Dim album = IO.Path.Combine(Startup.Root, "mm-album")
+        Startup.Song(album, "A")
+        Startup.Song(album, "B")
+        Write("folder list.txt", "")
+        Startup.Click(F.Label4)
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"+新增資料夾"}))
+        F.FolderBrowserDialog1.SelectedPath = album
+        Startup.Answer()
+        Startup.CellClick(F.DataGridView2, 0)
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), Does.Contain(album))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({album, "+新增資料夾"}))
+        F.PictureBox2.Image = Nothing
+        Startup.CellClick(F.DataGridView2, 0)
+        Assert.That(Rows(F.DataGridView2).OrderBy(Function(s) s), [Is].EqualTo({album & "/A", album & "/B"}))
+        Assert.That(F.Label14.Text, [Is].EqualTo(album & vbCrLf & "2首歌曲"))
+        Assert.That(F.PictureBox2.Visible And F.PictureBox2.Image IsNot Nothing)
+        Startup.Click(F.Label15)
+        Assert.That(F.Label13.Text, [Is].EqualTo("資料夾"))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({album, "+新增資料夾"}))
+    End Sub
+
+    <Test>
+    Public Sub DownloadedListsTheDownloadFolderNewestFirst()
+        Dim dl = IO.Path.Combine(Startup.Root, "mm-dl")
+        Dim stamp = New DateTime(2020, 1, 1)
+        For Each n In {"old", "new", "mid"}
+            IO.File.SetLastWriteTime(Startup.Song(dl, n), stamp.AddDays(Array.IndexOf({"old", "mid", "new"}, n)))
+        Next
+        IO.File.WriteAllText(IO.Path.Combine(dl, "note.txt"), "")
+        Dim settings = IO.File.ReadAllText(IO.Path.Combine(Data, "setting.txt"), BIG5)
+        Write("setting.txt", dl & vbCrLf & "x")
+        Try
+            Startup.Click(F.Label4)
+            Startup.Click(F.Label11)
+            Assert.That(Rows(F.DataGridView3), [Is].EqualTo({dl & "/new", dl & "/mid", dl & "/old"}))
+            Assert.That(F.Label17.Text, [Is].EqualTo(dl & vbCrLf & "3首歌曲"))
+        Finally
+            Write("setting.txt", settings)
+        End Try
+    End Sub
+
+    <Test>
+    Public Sub PlaylistsMakeOneAndAddSongsThroughForm4()
+        Dim album = IO.Path.Combine(Startup.Root, "mm-pl-album")
+        Dim sunny = Startup.Song(album, "晴天")
+        Startup.Song(album, "B")
+        Write("folder list.txt", album & vbCrLf)
+        Startup.Click(F.Label4)
+        Startup.Click(F.plt)
+        Assert.That(Rows(F.DataGridView5).Last(), [Is].EqualTo("+ 新增播放清單"))
+        Startup.Answer("mm new")
+        Startup.CellClick(F.DataGridView5, F.ListBox7.Items.Count)
+        Dim file = IO.Path.Combine(Data, "playlist", "mm new.txt")
+        Assert.That(IO.File.Exists(file))
+        Assert.That(F.Label28.Text, [Is].EqualTo("mm new"))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"+ 新增歌曲"}))
+        Startup.CellClick(F.DataGridView5, 0)
+        Startup.Pump(300)
+        Dim f4 = Application.OpenForms.OfType(Of MP.Form4)().Single()
+        Dim items = f4.CheckedListBox1.Items.Cast(Of String)().ToList()
+        Assert.That(items.OrderBy(Function(s) s), [Is].EqualTo({album & "/B.mp3", sunny}))
+        f4.CheckedListBox1.SetItemChecked(items.IndexOf(sunny), True)
+        Startup.Click(f4.Button1)
+        Startup.Pump(200)
+        Assert.That(IO.File.ReadAllText(file, BIG5), [Is].EqualTo(vbCrLf & sunny))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({album & "/晴天", "+ 新增歌曲"}))
+        Assert.That(F.Label27.Text, [Is].EqualTo("mm new" & vbNewLine & "1首歌曲"))
+        Startup.Click(F.Label26)
+        Assert.That(F.Label28.Text, [Is].EqualTo("播放清單"))
+        Assert.That(Rows(F.DataGridView5), Has.Member(IO.Path.Combine(Data, "playlist", "mm new")))
+        Assert.That(Rows(F.DataGridView5).Last(), [Is].EqualTo("+ 新增播放清單"))
+    End Sub
+
+    <Test>
+    Public Sub BlankLinesInListFilesAreSkippedSoRowsMatchTheirPaths()
+        Dim one = IO.Path.Combine(Startup.Root, "mm-blank", "One")
+        Dim two = IO.Path.Combine(Startup.Root, "mm-blank", "Two")
+        Startup.Song(one, "a")
+        Startup.Song(two, "b")
+        Write("folder list.txt", vbCrLf & one & vbCrLf & "  " & vbCrLf & vbCrLf & two & vbCrLf)
+        Startup.Click(F.Label4)
+        Startup.Click(F.Label10)
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({one, two, "+新增資料夾"}))
+        Startup.CellClick(F.DataGridView2, 1)
+        Assert.That(F.Label14.Text, [Is].EqualTo(two & vbCrLf & "1首歌曲"))
+
+        Dim songs = Startup.Root & "\mm-blank\"
+        Write(IO.Path.Combine("playlist", "mm blank.txt"), vbCrLf & songs & "晴天.mp3" & vbCrLf & vbCrLf & " " & vbCrLf & songs & "Let It Be.mp3" & vbCrLf)
+        Startup.Click(F.plt)
+        Startup.CellClick(F.DataGridView5, F.ListBox7.Items.IndexOf(IO.Path.Combine(Data, "playlist", "mm blank.txt")))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "Let It Be", "+ 新增歌曲"}))
+        Assert.That(F.ListBox7.Items, [Is].EqualTo({songs & "晴天.mp3", songs & "Let It Be.mp3"}))
+        Assert.That(F.Label27.Text, Does.EndWith("2首歌曲"))
+    End Sub
+
+    <Test>
+    Public Sub ANewPlaylistNeedsANameAndAnExistingNameOpensThatPlaylist()
+        Dim songs = Startup.Root & "\mm-old\"
+        Dim text = songs & "晴天.mp3" & vbCrLf & songs & "Hey.mp3"
+        Write(IO.Path.Combine("playlist", "mm old.txt"), text)
+        Write("folder list.txt", "")
+        Startup.Click(F.Label4)
+        Startup.Click(F.plt)
+        Dim count = F.ListBox7.Items.Count
+        Dim said As Func(Of String) = Nothing, typed = Startup.Answer(" ")
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               If typed() Is Nothing Then Exit Sub
+                               t.Stop()
+                               said = Startup.Answer()
+                           End Sub
+        t.Start()
+        Startup.CellClick(F.DataGridView5, count)
+        Assert.That(said(), Does.Contain("請輸入有效名稱"))
+        Assert.That(F.Label28.Text, [Is].EqualTo("播放清單"))
+        Assert.That(IO.Directory.GetFiles(IO.Path.Combine(Data, "playlist")).Length, [Is].EqualTo(count))
+
+        Startup.Answer("mm old")
+        Startup.CellClick(F.DataGridView5, count)
+        Assert.That(F.Label28.Text, [Is].EqualTo("mm old"))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "Hey", "+ 新增歌曲"}))
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "playlist", "mm old.txt"), BIG5), [Is].EqualTo(text))
+        Startup.Click(F.Label26)
+        Assert.That(F.ListBox7.Items.Count, [Is].EqualTo(count))
+    End Sub
+
+    <Test>
+    Public Sub FileSearchThrowsOnAMissingFolderAndGoesIntoSubfoldersOnlyWhenAsked()
+        Dim top = IO.Path.Combine(Startup.Root, "mm-search")
+        Dim a = Startup.Song(top, "top")
+        Dim b = Startup.Song(IO.Path.Combine(top, "sub", "deeper"), "deep")
+        Assert.Throws(Of IO.DirectoryNotFoundException)(Sub() F.GetFiles(top & "-missing", "*.mp3", New ListBox()))
+        Dim flat As New ListBox(), deep As New ListBox()
+        F.GetFileList(top, "*.mp3", flat)
+        F.GetFileList(top, "*.mp3", deep, True)
+        Assert.That(flat.Items, [Is].EqualTo({a}))
+        Assert.That(deep.Items.Cast(Of String)().OrderBy(Function(s) s.Length), [Is].EqualTo({a, b}))
+    End Sub
+
+End Class
