@@ -91,6 +91,8 @@ Partial Public Class Form1
                 songname.Text = Replace(d2(d2.length - 1), ".mp3", "")
                 AxWindowsMediaPlayer1.URL = playlist.Items(Val(playpoint.Text))
                 AxWindowsMediaPlayer1.Ctlcontrols.play()
+                TextBox2.Text = ""
+                Label24.Visible = True
                 ' Saved lyrics are looked up by song name in the lyrics folder under APPDATA.
                 If My.Computer.FileSystem.FileExists(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt") Then
                     Dim bc As String = My.Computer.FileSystem.ReadAllText(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt", System.Text.Encoding.GetEncoding("BIG5"))
@@ -234,6 +236,8 @@ Partial Public Class Form1
         AxWindowsMediaPlayer1.Ctlcontrols.play()
         ' The vinyl picture is set first so the previous song's cover is not left showing.
         PictureBox8.Image = My.Resources.vinyl_record
+        TextBox2.Text = ""
+        Label24.Visible = True
         If My.Computer.FileSystem.FileExists(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt") Then
             Dim bc As String = My.Computer.FileSystem.ReadAllText(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt", System.Text.Encoding.GetEncoding("BIG5"))
             TextBox2.Text = Trim(bc)

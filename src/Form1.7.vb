@@ -149,6 +149,8 @@ Partial Public Class Form1
                     ' refilled.
                     AxWindowsMediaPlayer1.URL = playlist.Items(Val(playpoint.Text))
                     AxWindowsMediaPlayer1.Ctlcontrols.play()
+                    TextBox2.Text = ""
+                    Label24.Visible = True
                     Dim fe As String = Environ("APPDATA") + "\Music Plaza\lyrics\" + songname.Text + ".txt"
                     Dim lrcexists As Boolean
                     lrcexists = My.Computer.FileSystem.FileExists(fe)
