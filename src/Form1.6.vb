@@ -264,6 +264,8 @@ Partial Public Class Form1
         Else
             If playstate.Text = "play" Then
 
+                ' A record still sliding back turns round.
+                Timer9.Enabled = False
                 Timer8.Enabled = True
             End If
 
