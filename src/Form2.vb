@@ -67,12 +67,12 @@ Public Class Form2
         If e.Cancelled = True Then
             Exit Sub
         End If
-        ' Only a successful download moves on to the next song.
+        ' A failed download is reported, then the queue goes on as after a finished one.
         If Not e.Error Is Nothing Then
             MsgBox(e.Error.ToString)
-        Else
+        End If
             If Form1.ListBox5.Items.Count = 0 Then
-                Form1.flash(Form1.Label16.Text & "下載完成.已完成所有任務.", 3)
+                If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成.已完成所有任務.", 3)
                 Form1.Label16.Text = "等待中"
                 Label1.Text = "wait"
                 Timer1.Enabled = True
@@ -94,7 +94,7 @@ Public Class Form2
                 Label4.Text = Form1.ListBox6.Items(0)
 
                 ' Label16 still names the finished song here. The next line replaces it.
-                Form1.flash(Form1.Label16.Text & "下載完成." & Form1.ListBox6.Items(0) & "開始下載.", 3)
+                If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成." & Form1.ListBox6.Items(0) & "開始下載.", 3)
                 Form1.Label16.Text = Form1.ListBox6.Items(0)
                 Form1.ListBox5.Items.Remove(Form1.ListBox5.Items(0))
                 Form1.ListBox6.Items.Remove(Form1.ListBox6.Items(0))
@@ -104,7 +104,6 @@ Public Class Form2
 
             End If
 
-        End If
     End Sub
 
     Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
