@@ -60,6 +60,8 @@ Public Class Startup
         Environment.SetEnvironmentVariable("SYSTEMDRIVE", Drive)
         Song(Catalog, "晴天", 64000)
         Song(Catalog, "Let It Be", 32000)
+        Song(Catalog, "Ob-La-Di, Ob-La-Da", 8000000)
+        Song(Catalog, "Removed Song", 16000)
         Song(IO.Path.Combine(Catalog, "private"), "晴天 demo", 16000)
         StartSite()
         F.Show()
@@ -122,15 +124,21 @@ Public Class Startup
                                Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
                                If d Is Nothing Then Exit Sub
                                t.Stop()
-                               seen = d.Text & " " & String.Join(" ", d.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(d))))
-                               Dim all = Descendants(d)
-                               If text IsNot Nothing Then all.OfType(Of TextBox)().First().Text = text
-                               Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK)
-                               If ok Is Nothing Then ok = all.OfType(Of Button)().First()
-                               ok.PerformClick()
+                               seen = Press(d, text)
                            End Sub
         t.Start()
         Return Function() seen
+    End Function
+
+    ''' <summary>Types text into the dialog's text box if given and presses OK; returns what it said.</summary>
+    Public Shared Function Press(d As Form, text As String) As String
+        Dim seen = d.Text & " " & String.Join(" ", d.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(d))))
+        Dim all = Descendants(d)
+        If text IsNot Nothing Then all.OfType(Of TextBox)().First().Text = text
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK)
+        If ok Is Nothing Then ok = all.OfType(Of Button)().First()
+        ok.PerformClick()
+        Return seen
     End Function
 
     Public Shared Function Descendants(c As Control) As List(Of Control)
