@@ -128,7 +128,7 @@ Partial Public Class Form1
             If ac = dpath Then
 
                 Try
-                    PictureBox8.Image = System.Drawing.Image.FromFile(dpath & "\" & songname.Text & ".jpg")
+                    PictureBox8.Image = Image.FromFile(dpath & "\" & songname.Text & ".jpg")
                 Catch
                     PictureBox8.Image = My.Resources.vinyl_record
                 End Try
@@ -136,7 +136,7 @@ Partial Public Class Form1
                 Try
                     ' Swaps "<songname>.mp3" in the full path for "cover.jpg"; a missing or
                     ' unreadable image falls back to the vinyl picture.
-                    PictureBox8.Image = System.Drawing.Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
+                    PictureBox8.Image = Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
                 Catch
                     PictureBox8.Image = My.Resources.vinyl_record
                 End Try
@@ -229,13 +229,13 @@ Partial Public Class Form1
         If ac = dpath Then
 
             Try
-                PictureBox8.Image = System.Drawing.Image.FromFile(dpath & "\" & songname.Text & ".jpg")
+                PictureBox8.Image = Image.FromFile(dpath & "\" & songname.Text & ".jpg")
             Catch
                 PictureBox8.Image = My.Resources.vinyl_record
             End Try
         Else
             Try
-                PictureBox8.Image = System.Drawing.Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
+                PictureBox8.Image = Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
             Catch
                 PictureBox8.Image = My.Resources.vinyl_record
             End Try
@@ -301,13 +301,13 @@ Partial Public Class Form1
         If ac = dpath Then
 
             Try
-                PictureBox8.Image = System.Drawing.Image.FromFile(dpath & "\" & songname.Text & ".jpg")
+                PictureBox8.Image = Image.FromFile(dpath & "\" & songname.Text & ".jpg")
             Catch
                 PictureBox8.Image = My.Resources.vinyl_record
             End Try
         Else
             Try
-                PictureBox8.Image = System.Drawing.Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
+                PictureBox8.Image = Image.FromFile(Replace(playlist.Items.Item(Val(playpoint.Text)), songname.Text & ".mp3", "cover.jpg"))
             Catch
                 PictureBox8.Image = My.Resources.vinyl_record
             End Try

@@ -143,6 +143,7 @@ Public Class Form3
                 drive = Replace(drive, "本機磁碟(", "")
                 drive = Replace(drive, ")", "")
                 drive = Replace(drive, "卸除式磁碟(", "")
+                drive = drive.ToString.TrimEnd("/"c)
                 GetFileList(drive & "\", "*.mp3", CheckedListBox2, True)
             Next
             ' The scan runs on the UI thread, so the busy panel and animation are only redrawn
@@ -172,7 +173,7 @@ Public Class Form3
                 ' Keeps the file's folder by dropping the last path segment. "C:\Music\a.mp3"
                 ' gives "C:\Music". A file in a drive root gives "C:" without a trailing
                 ' backslash.
-                ' Paths with "/", as GetFiles gives them under Mono, are split the same way.
+                ' Folders with "/", as GetDirectories gives them under Mono, are split the same way.
                 Dim folders As String() = Split(Replace(file.ToString, "/", "\"), "\")
                 Dim final As String = ""
                 For i = 0 To folders.Length - 3

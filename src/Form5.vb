@@ -3,7 +3,7 @@ Public Class Form5
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' Read through the bytes, so the picture file is not held open.
             Dim bytes As Byte() = My.Computer.FileSystem.ReadAllBytes(OpenFileDialog1.FileName)
-            PictureBox1.Image = Image.FromStream(New IO.MemoryStream(bytes))
+            PictureBox1.Image = System.Drawing.Image.FromStream(New IO.MemoryStream(bytes))
             Button2.Enabled = True
         End If
     End Sub

@@ -205,12 +205,14 @@ Public Class FormsTests
     End Sub
 
     <Test>
-    Public Sub ScanListsEachMusicFolderOnceSkipsWindowsFoldersAndTheSaveReplacesTheList()
+    Public Sub ScanListsEachMusicFolderOnceSkipsWindowsFoldersAndLinksAndTheSaveReplacesTheList()
         Dim restore = Keep("folder list.txt"), tree = IO.Path.Combine(Startup.Root, "scan2")
         For Each song In {"A\a1", "A\a2", "A\Sub\s1", "B\b1", "Win\Media\w1", "Prog\p1"}
             Startup.Song(IO.Path.Combine(tree, IO.Path.GetDirectoryName(song)), IO.Path.GetFileName(song))
         Next
         IO.Directory.CreateDirectory(IO.Path.Combine(tree, "NoMusic"))
+        ' A symbolic link back up the tree, as /proc/<n>/root is to "/".
+        Process.Start("ln", "-s """ & tree & """ """ & IO.Path.Combine(tree, "A", "Sub", "up") & """").WaitForExit()
         Environment.SetEnvironmentVariable("windir", IO.Path.Combine(tree, "Win"))
         Environment.SetEnvironmentVariable("programfiles", IO.Path.Combine(tree, "Prog"))
         IO.File.WriteAllText(FolderList, "old" & vbCrLf)

@@ -110,13 +110,20 @@ Public Class LyricsCoverTests
     End Sub
 
     <Test>
-    Public Sub ChosenCoverIsSavedAsTheFoldersCoverAndAlDelRemovesIt()
+    Public Sub ACoverChosenForASongOfAFolderIsSavedThereShownWithItsSongsAndAlDelRemovesIt()
         Dim folder = IO.Path.Combine(Startup.Root, "Cover Album")
-        Play(Startup.Root & "\Cover Album", "Cover Song")
+        Startup.Song(folder, "Cover Song", 1600000)
+        Startup.Song(folder, "Next Song", 1600000)
+        IO.File.WriteAllText(IO.Path.Combine(Startup.AppData, "Music Plaza", "folder list.txt"), folder & vbCrLf)
+        Startup.Click(F.Label4)
+        Startup.Click(F.Label10)
+        Startup.CellClick(F.DataGridView2, 0)
+        Startup.CellClick(F.DataGridView2, Enumerable.Range(0, F.ListBox1.Items.Count).First(Function(i) CStr(F.ListBox1.Items(i)).EndsWith("Cover Song.mp3")))
+        Startup.Click(F.Label2)
+        Startup.Click(F.PictureBox7)
         F.al_seach.PerformClick()
         Dim form5 = MP.My.MyProject.Forms.Form5
         Assert.That(form5.Visible, [Is].True)
-        Assert.That(MP.My.MyProject.Forms.Form6.loc.Replace("\\", "\"), [Is].EqualTo(Startup.Root & "\Cover Album\cover.jpg"))
         ChooseFile(Picture(New Size(48, 40), Color.Red))
         Startup.Click(form5.Button1)
         Assert.That(form5.Button2.Enabled, [Is].True)
@@ -126,6 +133,12 @@ Public Class LyricsCoverTests
         Assert.That(F.PictureBox8.Image.Size, [Is].EqualTo(New Size(48, 40)))
         Assert.That(CType(F.PictureBox2.Image, Bitmap).GetPixel(24, 20).R, [Is].GreaterThan(200))
         Assert.That(form5.IsDisposed, [Is].True)
+        F.PictureBox8.Image = Nothing
+        Startup.Click(F.PictureBox10)
+        Assert.That(F.songname.Text & " " & F.PictureBox8.Image.Size.ToString(), [Is].EqualTo("Next Song " & New Size(48, 40).ToString()))
+        Startup.Click(F.Label15)
+        Startup.CellClick(F.DataGridView2, 0)
+        Assert.That(F.PictureBox2.Image.Size, [Is].EqualTo(New Size(48, 40)))
 
         F.al_del.PerformClick()
         Assert.That(IO.File.Exists(IO.Path.Combine(folder, "cover.jpg")), [Is].False)

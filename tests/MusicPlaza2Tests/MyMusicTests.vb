@@ -36,7 +36,7 @@ Public Class MyMusicTests
         Assert.That(Rows(F.DataGridView2), [Is].EqualTo({album, "+新增資料夾"}))
         F.PictureBox2.Image = Nothing
         Startup.CellClick(F.DataGridView2, 0)
-        Assert.That(Rows(F.DataGridView2).OrderBy(Function(s) s), [Is].EqualTo({album & "/A", album & "/B"}))
+        Assert.That(Rows(F.DataGridView2).OrderBy(Function(s) s), [Is].EqualTo({"A", "B"}))
         Assert.That(F.Label14.Text, [Is].EqualTo(album & vbCrLf & "2首歌曲"))
         Assert.That(F.PictureBox2.Visible And F.PictureBox2.Image IsNot Nothing)
         Startup.Click(F.Label15)
@@ -67,7 +67,8 @@ Public Class MyMusicTests
     <Test>
     Public Sub PlaylistsMakeOneAndAddSongsThroughForm4()
         Dim album = IO.Path.Combine(Startup.Root, "mm-pl-album")
-        Dim sunny = Startup.Song(album, "晴天")
+        Dim sunny = album & "\晴天.mp3"
+        Startup.Song(album, "晴天")
         Startup.Song(album, "B")
         Write("folder list.txt", album & vbCrLf)
         Startup.Click(F.Label4)
@@ -83,17 +84,25 @@ Public Class MyMusicTests
         Startup.Pump(300)
         Dim f4 = Application.OpenForms.OfType(Of MP.Form4)().Single()
         Dim items = f4.CheckedListBox1.Items.Cast(Of String)().ToList()
-        Assert.That(items.OrderBy(Function(s) s), [Is].EqualTo({album & "/B.mp3", sunny}))
+        Assert.That(items.OrderBy(Function(s) s), [Is].EqualTo({album & "\B.mp3", sunny}))
         f4.CheckedListBox1.SetItemChecked(items.IndexOf(sunny), True)
         Startup.Click(f4.Button1)
         Startup.Pump(200)
         Assert.That(IO.File.ReadAllText(file, BIG5), [Is].EqualTo(vbCrLf & sunny))
-        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({album & "/晴天", "+ 新增歌曲"}))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "+ 新增歌曲"}))
         Assert.That(F.Label27.Text, [Is].EqualTo("mm new" & vbNewLine & "1首歌曲"))
         Startup.Click(F.Label26)
         Assert.That(F.Label28.Text, [Is].EqualTo("播放清單"))
-        Assert.That(Rows(F.DataGridView5), Has.Member(IO.Path.Combine(Data, "playlist", "mm new")))
         Assert.That(Rows(F.DataGridView5).Last(), [Is].EqualTo("+ 新增播放清單"))
+        ' Opened from its row, the playlist takes more songs the same way.
+        Startup.CellClick(F.DataGridView5, Array.IndexOf(Rows(F.DataGridView5), "mm new"))
+        Startup.CellClick(F.DataGridView5, 1)
+        Startup.Pump(300)
+        f4 = Application.OpenForms.OfType(Of MP.Form4)().Single()
+        f4.CheckedListBox1.SetItemChecked(f4.CheckedListBox1.Items.IndexOf(album & "\B.mp3"), True)
+        Startup.Click(f4.Button1)
+        Assert.That(IO.File.ReadAllText(file, BIG5), [Is].EqualTo(vbCrLf & sunny & vbCrLf & album & "\B.mp3"))
+        Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "B", "+ 新增歌曲"}))
     End Sub
 
     <Test>
@@ -112,7 +121,7 @@ Public Class MyMusicTests
         Dim songs = Startup.Root & "\mm-blank\"
         Write(IO.Path.Combine("playlist", "mm blank.txt"), vbCrLf & songs & "晴天.mp3" & vbCrLf & vbCrLf & " " & vbCrLf & songs & "Let It Be.mp3" & vbCrLf)
         Startup.Click(F.plt)
-        Startup.CellClick(F.DataGridView5, F.ListBox7.Items.IndexOf(IO.Path.Combine(Data, "playlist", "mm blank.txt")))
+        Startup.CellClick(F.DataGridView5, F.ListBox7.Items.IndexOf(Startup.AppData & "\Music Plaza\playlist\mm blank.txt"))
         Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "Let It Be", "+ 新增歌曲"}))
         Assert.That(F.ListBox7.Items, [Is].EqualTo({songs & "晴天.mp3", songs & "Let It Be.mp3"}))
         Assert.That(F.Label27.Text, Does.EndWith("2首歌曲"))
@@ -152,8 +161,9 @@ Public Class MyMusicTests
     <Test>
     Public Sub FileSearchThrowsOnAMissingFolderAndGoesIntoSubfoldersOnlyWhenAsked()
         Dim top = IO.Path.Combine(Startup.Root, "mm-search")
-        Dim a = Startup.Song(top, "top")
-        Dim b = Startup.Song(IO.Path.Combine(top, "sub", "deeper"), "deep")
+        Dim a = top & "\top.mp3", b = top & "/sub/deeper\deep.mp3"
+        Startup.Song(top, "top")
+        Startup.Song(IO.Path.Combine(top, "sub", "deeper"), "deep")
         Assert.Throws(Of IO.DirectoryNotFoundException)(Sub() F.GetFiles(top & "-missing", "*.mp3", New ListBox()))
         Dim flat As New ListBox(), deep As New ListBox()
         F.GetFileList(top, "*.mp3", flat)

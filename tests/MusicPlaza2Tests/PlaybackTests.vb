@@ -41,11 +41,9 @@ Public Class PlaybackTests
         IO.File.WriteAllText(file, String.Join(vbCrLf, songs) & vbCrLf, Big5)
         made.Add(file)
         Startup.Click(F.plt)
-        ' Paths from the file system use "/" here, so a row shows the whole path (NOTES.md).
-        Dim shows As Func(Of Object, Boolean) = Function(v) CStr(v) = name OrElse CStr(v).EndsWith("/" & name)
-        Dim row = F.DataGridView5.Rows.Cast(Of DataGridViewRow)().First(Function(r) shows(r.Cells(0).Value))
+        Dim row = F.DataGridView5.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = name)
         Startup.CellClick(F.DataGridView5, row.Index)
-        Assert.That(shows(F.Label28.Text), F.Label28.Text)
+        Assert.That(F.Label28.Text, [Is].EqualTo(name))
     End Sub
 
     Private Sub Lyrics(songName As String, text As String)
