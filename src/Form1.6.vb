@@ -222,8 +222,10 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         If rl.Text = "r" Then
+            Timer3.Enabled = False
             Timer4.Enabled = True
         Else
+            Timer4.Enabled = False
             Timer3.Enabled = True
         End If
         Timer5.Enabled = False

@@ -365,12 +365,12 @@ Partial Public Class Form1
                 DataGridView1.Rows.Add(ListBox4.Items.Item(index))
             Next
             Dim btn2 As New DataGridViewButtonColumn
-            DataGridView1.Columns.Add(btn2)
             btn2.HeaderText = "Click Data"
             btn2.Text = "下載"
             btn2.Name = "btn"
             ' Shows "下載" on every row instead of a per-cell value.
             btn2.UseColumnTextForButtonValue = True
+            DataGridView1.Columns.Add(btn2)
             Timer1.Enabled = False
             PictureBox1.Visible = False
             Label9.Visible = False

@@ -236,12 +236,12 @@ Partial Public Class Form1
 
             Next
             Dim btn As New DataGridViewButtonColumn
-            DataGridView1.Columns.Add(btn)
             btn.HeaderText = "Click Data"
             btn.Text = "下載"
             btn.Name = "btn"
             ' Shows "下載" on every row instead of a per-cell value.
             btn.UseColumnTextForButtonValue = True   ' 將選項顯示在所有欄位
+            DataGridView1.Columns.Add(btn)
             Timer1.Enabled = False
             PictureBox1.Visible = False
             Label9.Visible = False

@@ -549,12 +549,12 @@ Partial Public Class Form1
 
                 Application.DoEvents()
 
-                index = e.RowIndex.ToString
-
                 ' The Catch only covers starting the request. A second call while a download is
                 ' still running throws and is caught there too. Errors during the transfer are not
                 ' reported here.
                 download.DownloadDataAsync(New Uri(Trim(str1)))
+
+                index = e.RowIndex.ToString
 
             Catch ex As Exception
                 MsgBox("無法連接網路.")
@@ -586,11 +586,11 @@ Partial Public Class Form1
                 add(ListBox4.Items(i))
             Next
             Dim btn As New DataGridViewButtonColumn
-            DataGridView1.Columns.Add(btn)
             btn.HeaderText = "Click Data"
             btn.Text = "下載"
             btn.Name = "btn"
             btn.UseColumnTextForButtonValue = True
+            DataGridView1.Columns.Add(btn)
         Catch ex As Exception
             MsgBox("無法連接網路.")
         End Try

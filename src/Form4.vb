@@ -22,7 +22,7 @@ Public Class Form4
         Dim file As String = Environ("APPDATA") & "\Music Plaza\playlist\" & name & ".txt"
         For Each a In CheckedListBox1.CheckedIndices
             Dim song As String = CheckedListBox1.Items(a)
-            My.Computer.FileSystem.WriteAllText(file, vbCrLf & song, True, System.Text.Encoding.GetEncoding("BIG5"))
+            My.Computer.FileSystem.WriteAllText(file, vbCrLf & song, True)
             ' The "+ 新增歌曲" row sits at the index equal to the song count, so after the Add it
             ' is at Count - 1, where the new row goes.
             Form1.ListBox7.Items.Add(song)

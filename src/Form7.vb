@@ -17,7 +17,7 @@ Public Class Form7
         Dim file As String = Environ("APPDATA") & "\Music Plaza\setting.txt"
         Dim line As String() = Split(My.Computer.FileSystem.ReadAllText(file, System.Text.Encoding.GetEncoding("BIG5")), vbCrLf)
         line(0) = TextBox1.Text
-        My.Computer.FileSystem.WriteAllText(file, Join(line, vbCrLf), False, System.Text.Encoding.GetEncoding("BIG5"))
+        My.Computer.FileSystem.WriteAllText(file, Join(line, vbCrLf), False)
         Form1.dpath = TextBox1.Text
         My.Computer.FileSystem.CreateDirectory(TextBox1.Text)
         Me.Close()

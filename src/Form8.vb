@@ -16,7 +16,7 @@ Public Class Form8
                 folders = folders & lines(i) & vbCrLf
             End If
         Next
-        My.Computer.FileSystem.WriteAllText(FILE_NAME, folders, False, System.Text.Encoding.GetEncoding("BIG5"))
+        My.Computer.FileSystem.WriteAllText(FILE_NAME, folders, False)
         ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
     End Sub
 
@@ -36,6 +36,10 @@ Public Class Form8
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Dim i As Integer = ComboBox3.SelectedIndex
         If i < 0 Then Exit Sub
+        If Trim(TextBox1.Text) = "" Then
+            MsgBox("請輸入有效名稱")
+            Exit Sub
+        End If
         My.Computer.FileSystem.RenameFile(ListBox1.Items(i), TextBox1.Text & ".txt")
         ListBox1.Items(i) = Environ("APPDATA") & "\Music Plaza\playlist\" & TextBox1.Text & ".txt"
         ComboBox2.Items(i) = TextBox1.Text

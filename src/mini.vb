@@ -16,6 +16,17 @@ Public Class mini
         End If
     End Sub
 
+    ' Form1's song and play state, followed while the mini player is shown: a song that ends
+    ' goes on to the next one without a click here.
+    Private WithEvents song As Label = Form1.songname
+    Private WithEvents state As Label = Form1.playstate
+
+    Private Sub song_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles song.TextChanged, state.TextChanged
+        If Me.Visible Then
+            ShowSong()
+        End If
+    End Sub
+
     ' Show after Hide does not raise Shown again, so the refresh follows VisibleChanged.
     Private Sub mini_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         If Me.Visible Then

@@ -105,7 +105,7 @@ Public Class FormsTests
     Public Sub MiniPlayerSkipsPausesAndGoesBack()
         Dim list = IO.Path.Combine(Settings, "playlist", "tp5 mini.txt")
         Startup.Song(IO.Path.Combine(Startup.Root, "mini"), "One", 1600000)
-        Startup.Song(IO.Path.Combine(Startup.Root, "mini"), "Two", 1600000)
+        Startup.Song(IO.Path.Combine(Startup.Root, "mini"), "Two", 1600)
         IO.File.WriteAllText(list, Startup.Root & "\mini\One.mp3" & vbCrLf & Startup.Root & "\mini\Two.mp3" & vbCrLf)
         Dim m = MP.My.MyProject.Forms.mini
         Try
@@ -130,6 +130,13 @@ Public Class FormsTests
             Startup.Click(F.PictureBox10)
             Startup.Click(F.PictureBox18)
             Assert.That(m.Label1.Text, [Is].EqualTo("Two"))
+            ' A song that ends goes on to the next by itself, and the mini player follows Form1.
+            Startup.Pump(5000, Function() m.Label1.Text = "One")
+            Assert.That(m.Label1.Text & F.playpoint.Text, [Is].EqualTo("One0"))
+            Dim icon = m.PictureBox2.Image
+            Startup.Click(F.PictureBox9)
+            Assert.That(F.playstate.Text, [Is].EqualTo("pause"))
+            Assert.That(m.PictureBox2.Image, [Is].Not.SameAs(icon))
             Startup.Click(m.Label2)
         Finally
             F.Show()
@@ -138,7 +145,7 @@ Public Class FormsTests
     End Sub
 
     <Test>
-    Public Sub EditRemovesAFolderAndRenamesAndDeletesAPlaylist()
+    Public Sub EditRemovesAFolderAndRenamesAndDeletesAPlaylistAndRefusesABlankName()
         Dim restore = Keep("folder list.txt"), lists = IO.Path.Combine(Settings, "playlist")
         Dim pop = Startup.Root & "\Pop", text = vbCrLf & pop & vbCrLf & pop & " Live" & vbCrLf
         IO.File.WriteAllText(FolderList, text)
@@ -156,6 +163,26 @@ Public Class FormsTests
             f8.ComboBox1.SelectedIndex = 0
             Startup.Click(f8.Button1)
             Assert.That(IO.File.ReadAllText(FolderList), [Is].EqualTo(pop & " Live" & vbCrLf))
+            ' A folder added after that is read back with its Chinese name and its songs.
+            Dim chinese = IO.Path.Combine(Startup.Root, "華語 精選")
+            Startup.Song(chinese, "歌")
+            Startup.Click(F.Label4)
+            Startup.Click(F.Label10)
+            F.FolderBrowserDialog1.SelectedPath = chinese
+            Startup.Answer()
+            Startup.CellClick(F.DataGridView2, F.ListBox1.Items.Count)
+            Assert.That(F.ListBox1.Items, [Is].EqualTo({pop & " Live", chinese}))
+            Startup.CellClick(F.DataGridView2, 1)
+            Assert.That(F.Label14.Text, [Is].EqualTo(chinese & vbCrLf & "1首歌曲"))
+            Startup.Click(F.Label15)
+            ' A blank name renames nothing.
+            f8.TextBox1.Text = " "
+            f8.ComboBox3.SelectedIndex = Index(f8.ComboBox3, "tp5 old")
+            Dim said = Startup.Answer()
+            Startup.Click(f8.Button3)
+            Assert.That(said(), Does.Contain("請輸入有效名稱"))
+            Assert.That(IO.File.Exists(IO.Path.Combine(lists, "tp5 old.txt")))
+            f8.TextBox1.Text = "tp5 new"
             f8.ComboBox3.SelectedIndex = Index(f8.ComboBox3, "tp5 old")
             Startup.Click(f8.Button3)
             Assert.That(IO.Directory.GetFiles(lists, "tp5 *").Select(Function(x) IO.File.ReadAllText(x)), [Is].EqualTo({"song"}))

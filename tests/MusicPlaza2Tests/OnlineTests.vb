@@ -67,6 +67,7 @@ Public Class OnlineTests
         Startup.CellClick(F.DataGridView7, 0)
         Assert.That(F.webm.Visible And Not F.home.Visible)
         Assert.That(Rows(F.DataGridView1), [Is].EqualTo({"Let It Be"}))
+        Assert.That(F.DataGridView1.Rows(0).Cells(1).FormattedValue, [Is].EqualTo("下載"))
         Startup.Click(F.Label2)
         Startup.Click(F.Label30)
         Assert.That(F.DataGridView6.Visible And Not F.DataGridView7.Visible)
@@ -79,7 +80,7 @@ Public Class OnlineTests
         Assert.That(Seen.Count, [Is].EqualTo(3))
         Assert.That(F.TextBox1.Text, [Is].EqualTo("晴天"))
         Assert.That(Rows(F.DataGridView1), [Is].EqualTo({"晴天"}))
-        Assert.That(DirectCast(F.DataGridView1.Columns(1), DataGridViewButtonColumn).Text, [Is].EqualTo("下載"))
+        Assert.That(F.DataGridView1.Rows(0).Cells(1).FormattedValue, [Is].EqualTo("下載"))
         Assert.That(F.PictureBox1.Visible, [Is].False)
     End Sub
 
@@ -91,7 +92,7 @@ Public Class OnlineTests
         Assert.That(F.PictureBox1.Visible And F.Label9.Visible)
         Startup.Pump(5000, Function() Not F.PictureBox1.Visible)
         Assert.That(Rows(F.DataGridView1), [Is].EqualTo({"晴天"}))
-        Assert.That(DirectCast(F.DataGridView1.Columns(1), DataGridViewButtonColumn).Text, [Is].EqualTo("下載"))
+        Assert.That(F.DataGridView1.Rows(0).Cells(1).FormattedValue, [Is].EqualTo("下載"))
         Assert.That(F.Label9.Visible Or F.Timer1.Enabled, [Is].False)
         Assert.That(Seen, [Is].Empty)
     End Sub
@@ -145,19 +146,22 @@ Public Class OnlineTests
     End Sub
 
     <Test>
-    Public Sub NoResultsLeaveAnEmptyGridAndASecondDownloadWhileThePageLoadsIsRefused()
+    Public Sub NoResultsLeaveAnEmptyGridAndASecondDownloadWhileThePageLoadsIsRefusedAndLeavesTheFirstTitle()
         Search("zzz 無此歌")
         Assert.That(F.DataGridView1.Rows.Count, [Is].EqualTo(0))
         Assert.That(F.PictureBox1.Visible Or F.Label9.Visible, [Is].False)
         Assert.That(Seen, [Is].Empty)
-        Dim file = F.dpath & "\Let It Be.mp3"
+        Dim file = F.dpath & "\Let It Be.mp3", other = F.dpath & "\晴天.mp3"
         IO.File.Delete(file)
-        Search("Let It Be")
-        Startup.CellClick(F.DataGridView1, 0, 1)
-        Startup.CellClick(F.DataGridView1, 0, 1)
+        IO.File.Delete(other)
+        Search("")
+        Dim titles = Rows(F.DataGridView1).ToList()
+        Startup.CellClick(F.DataGridView1, titles.IndexOf("Let It Be"), 1)
+        Startup.CellClick(F.DataGridView1, titles.IndexOf("晴天"), 1)
         Assert.That(Seen, Has.One.Contains("無法連接網路."))
         Startup.Pump(5000, Function() IO.File.Exists(file) AndAlso F2.Label1.Text = "wait")
         Assert.That(New IO.FileInfo(file).Length, [Is].EqualTo(32000))
+        Assert.That(IO.File.Exists(other), [Is].False)
         Assert.That(F.ListBox6.Items.Count + F.DataGridView4.Rows.Count, [Is].EqualTo(0))
         Assert.That(Seen.Count, [Is].EqualTo(1))
     End Sub

@@ -316,7 +316,7 @@ Public Class PlaybackTests
     <Test>
     Public Sub ALongTitleScrollsAndAShortOneStaysPut()
         Dim longName = "A Very Long Song Title That Runs Far Past The Buttons Of The Player Bar"
-        Dim s = {Song(longName, LongSong), Song("短", LongSong)}
+        Dim s = {Song(longName, LongSong * 10), Song(longName & " And On And On", LongSong), Song("短", LongSong)}
         OpenPlaylist("跑馬燈", s)
         Startup.CellClick(F.DataGridView5, 0)
         Assert.That(F.snt.Text, [Is].EqualTo(longName))
@@ -332,6 +332,14 @@ Public Class PlaybackTests
         Assert.That(F.snt.Left, [Is].LessThan(start - 20), "the title scrolls left")
         Assert.That(F.Timer3.Enabled, [Is].True)
         Assert.That(lefts.Count, [Is].GreaterThan(15), "step by step")
+
+        ' The next long title starts while this one scrolls back: it still scrolls left after the wait.
+        Startup.Pump(15000, Function() F.Timer4.Enabled)
+        Startup.Click(F.PictureBox5)
+        Startup.Pump(3000, Function() Not F.Timer5.Enabled)
+        Dim back = F.snt.Left
+        Startup.Pump(2000, Function() F.snt.Left < back - 10)
+        Assert.That(F.snt.Left, [Is].LessThan(back - 10), "the next title scrolls left")
 
         Startup.Click(F.PictureBox5)
         Assert.That(F.snt.Text, [Is].EqualTo("短"))
