@@ -237,7 +237,7 @@ x:
         Else
             Dim filesUnOrdered As New List(Of FileInfo)
             Dim files As IEnumerable(Of FileInfo)
-            For Each foundFile As String In Directory.GetFiles(MyDir, name)
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(MyDir, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, name)
                 filesUnOrdered.Add(New FileInfo(foundFile))
             Next
             ' Files are ordered by UTC write time, newest first.

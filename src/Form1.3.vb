@@ -13,6 +13,7 @@ Partial Public Class Form1
                     FolderBrowserDialog1.ShowDialog()
                     ''指定使用者選取的資料夾
                     Dim newfd As String = FolderBrowserDialog1.SelectedPath
+                    newfd = Replace(newfd, "/", "\")
                     ' Each path is appended after a CRLF, so the file starts with a blank line;
                     ' blank lines are skipped on reading.
                     My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\folder list.txt", "" & vbCrLf & newfd, True)

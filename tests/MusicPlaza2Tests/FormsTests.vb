@@ -171,9 +171,9 @@ Public Class FormsTests
             F.FolderBrowserDialog1.SelectedPath = chinese
             Startup.Answer()
             Startup.CellClick(F.DataGridView2, F.ListBox1.Items.Count)
-            Assert.That(F.ListBox1.Items, [Is].EqualTo({pop & " Live", chinese}))
+            Assert.That(F.DataGridView2.Rows(1).Cells(0).Value, [Is].EqualTo("華語 精選"))
             Startup.CellClick(F.DataGridView2, 1)
-            Assert.That(F.Label14.Text, [Is].EqualTo(chinese & vbCrLf & "1首歌曲"))
+            Assert.That(F.Label14.Text, [Is].EqualTo(chinese.Replace("/", "\") & vbCrLf & "1首歌曲"))
             Startup.Click(F.Label15)
             ' A blank name renames nothing.
             f8.TextBox1.Text = " "

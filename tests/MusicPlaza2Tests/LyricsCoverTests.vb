@@ -151,7 +151,12 @@ Public Class LyricsCoverTests
     <Test>
     Public Sub ADownloadedSongTakesItsOwnCoverAndOneWithoutFallsBackToTheRecord()
         Dim folderCover = IO.File.ReadAllBytes(F.dpath & "\cover.jpg")
-        Play(F.dpath, "Downloaded Song")
+        Startup.Song(F.dpath, "Downloaded Song", 1600000)
+        Startup.Click(F.Label4)
+        Startup.Click(F.Label11)
+        Startup.CellClick(F.DataGridView3, Array.IndexOf(F.DataGridView3.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray(), "Downloaded Song"))
+        Startup.Click(F.Label2)
+        Startup.Click(F.PictureBox7)
         F.al_seach.PerformClick()
         Dim form5 = MP.My.MyProject.Forms.Form5
         Assert.That(MP.My.MyProject.Forms.Form6.loc, [Is].EqualTo(F.dpath & "\Downloaded Song.jpg"))

@@ -32,21 +32,21 @@ Public Class MyMusicTests
         F.FolderBrowserDialog1.SelectedPath = album
         Startup.Answer()
         Startup.CellClick(F.DataGridView2, 0)
-        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), Does.Contain(album))
-        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({album, "+新增資料夾"}))
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), Does.Contain(album.Replace("/", "\")))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"mm-album", "+新增資料夾"}))
         F.PictureBox2.Image = Nothing
         Startup.CellClick(F.DataGridView2, 0)
         Assert.That(Rows(F.DataGridView2).OrderBy(Function(s) s), [Is].EqualTo({"A", "B"}))
-        Assert.That(F.Label14.Text, [Is].EqualTo(album & vbCrLf & "2首歌曲"))
+        Assert.That(F.Label14.Text, [Is].EqualTo(album.Replace("/", "\") & vbCrLf & "2首歌曲"))
         Assert.That(F.PictureBox2.Visible And F.PictureBox2.Image IsNot Nothing)
         Startup.Click(F.Label15)
         Assert.That(F.Label13.Text, [Is].EqualTo("資料夾"))
-        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({album, "+新增資料夾"}))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"mm-album", "+新增資料夾"}))
     End Sub
 
     <Test>
-    Public Sub DownloadedListsTheDownloadFolderNewestFirst()
-        Dim dl = IO.Path.Combine(Startup.Root, "mm-dl")
+    Public Sub DownloadedListsTheDownloadFolderNewestFirstAndARowPlaysWithItsLyricsAndCover()
+        Dim dl = Startup.Root & "\mm-dl"
         Dim stamp = New DateTime(2020, 1, 1)
         For Each n In {"old", "new", "mid"}
             IO.File.SetLastWriteTime(Startup.Song(dl, n), stamp.AddDays(Array.IndexOf({"old", "mid", "new"}, n)))
@@ -54,12 +54,24 @@ Public Class MyMusicTests
         IO.File.WriteAllText(IO.Path.Combine(dl, "note.txt"), "")
         Dim settings = IO.File.ReadAllText(IO.Path.Combine(Data, "setting.txt"), BIG5)
         Write("setting.txt", dl & vbCrLf & "x")
+        Write(IO.Path.Combine("lyrics", "new.txt"), "新 words")
+        Dim dpath = F.dpath
+        F.dpath = dl
+        Using b As New Bitmap(30, 10)
+            b.Save(IO.Path.Combine(Startup.Root, "mm-dl", "new.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
         Try
             Startup.Click(F.Label4)
             Startup.Click(F.Label11)
-            Assert.That(Rows(F.DataGridView3), [Is].EqualTo({dl & "/new", dl & "/mid", dl & "/old"}))
+            Assert.That(Rows(F.DataGridView3), [Is].EqualTo({"new", "mid", "old"}))
             Assert.That(F.Label17.Text, [Is].EqualTo(dl & vbCrLf & "3首歌曲"))
+            Startup.CellClick(F.DataGridView3, 0)
+            Assert.That({F.songname.Text, F.ft.Text, F.TextBox2.Text}, [Is].EqualTo({"new", "mm-dl", "新 words"}))
+            Assert.That(F.PictureBox8.Image.Size, [Is].EqualTo(New Size(30, 10)))
         Finally
+            Startup.Click(F.PictureBox4)
+            F.dpath = dpath
+            IO.File.Delete(IO.Path.Combine(Data, "lyrics", "new.txt"))
             Write("setting.txt", settings)
         End Try
     End Sub
