@@ -46,6 +46,16 @@ Public Class LyricsCoverTests
         Startup.Pump(100)
     End Sub
 
+    ''' <summary>Puts the song in the download folder, plays its 下載的音樂 row and shows the now-playing panel.</summary>
+    Private Sub PlayDownloaded(song As String)
+        Startup.Song(F.dpath, song, 1600000)
+        Startup.Click(F.Label4)
+        Startup.Click(F.Label11)
+        Startup.CellClick(F.DataGridView3, Enumerable.Range(0, F.DataGridView3.Rows.Count).First(Function(i) CStr(F.DataGridView3.Rows(i).Cells(0).Value) = song))
+        Startup.Click(F.Label2)
+        Startup.Click(F.PictureBox7)
+    End Sub
+
     ''' <summary>Answers Mono's open-file dialog with the given file: types its name and presses Open.</summary>
     Private Shared Sub ChooseFile(file As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -151,12 +161,7 @@ Public Class LyricsCoverTests
     <Test>
     Public Sub ADownloadedSongTakesItsOwnCoverAndOneWithoutFallsBackToTheRecord()
         Dim folderCover = IO.File.ReadAllBytes(F.dpath & "\cover.jpg")
-        Startup.Song(F.dpath, "Downloaded Song", 1600000)
-        Startup.Click(F.Label4)
-        Startup.Click(F.Label11)
-        Startup.CellClick(F.DataGridView3, Array.IndexOf(F.DataGridView3.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(0).Value).ToArray(), "Downloaded Song"))
-        Startup.Click(F.Label2)
-        Startup.Click(F.PictureBox7)
+        PlayDownloaded("Downloaded Song")
         F.al_seach.PerformClick()
         Dim form5 = MP.My.MyProject.Forms.Form5
         Assert.That(MP.My.MyProject.Forms.Form6.loc, [Is].EqualTo(F.dpath & "\Downloaded Song.jpg"))
@@ -182,9 +187,7 @@ Public Class LyricsCoverTests
         Assert.That(F.Label24.Visible, [Is].True)
 
         Play(Startup.Root & "\Quiet Album", "Sung Song")
-        Startup.Song(F.dpath, "Quiet Downloaded Song", 1600000)
-        Startup.Click(F.Label11)
-        Startup.CellClick(F.DataGridView3, Enumerable.Range(0, F.ListBox3.Items.Count).First(Function(i) CStr(F.ListBox3.Items(i)).EndsWith("Quiet Downloaded Song.mp3")))
+        PlayDownloaded("Quiet Downloaded Song")
         Assert.That(F.TextBox2.Text, [Is].Empty)
         Assert.That(F.Label24.Visible, [Is].True)
     End Sub

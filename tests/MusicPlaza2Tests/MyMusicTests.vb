@@ -69,7 +69,7 @@ Public Class MyMusicTests
             Assert.That({F.songname.Text, F.ft.Text, F.TextBox2.Text}, [Is].EqualTo({"new", "mm-dl", "新 words"}))
             Assert.That(F.PictureBox8.Image.Size, [Is].EqualTo(New Size(30, 10)))
         Finally
-            Startup.Click(F.PictureBox4)
+            If F.playstate.Text = "play" Then Startup.Click(F.PictureBox4)
             F.dpath = dpath
             IO.File.Delete(IO.Path.Combine(Data, "lyrics", "new.txt"))
             Write("setting.txt", settings)
