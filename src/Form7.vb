@@ -7,6 +7,7 @@ Public Class Form7
         FolderBrowserDialog1.SelectedPath = TextBox1.Text
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TextBox1.Text = FolderBrowserDialog1.SelectedPath
+            TextBox1.Text = Replace(TextBox1.Text, "/", "\")
         End If
     End Sub
 

@@ -76,7 +76,7 @@ Public Class FormsTests
     Public Sub SettingsChangesTheDownloadFolder()
         Dim file = IO.Path.Combine(Settings, "setting.txt")
         Dim restore = Keep("setting.txt"), dpath = F.dpath
-        Dim chosen = IO.Path.Combine(Startup.Root, "下載 新")
+        Dim chosen = IO.Path.Combine(Startup.Root, "下載 新"), kept = chosen.Replace("/", "\")
         Startup.Song(chosen, "新歌")
         IO.File.WriteAllText(file, dpath & vbCrLf & "second", Text.Encoding.GetEncoding("BIG5"))
         Try
@@ -88,14 +88,17 @@ Public Class FormsTests
             Assert.That(f7.TextBox1.Text, [Is].EqualTo(dpath))
             ChooseFolder(f7.FolderBrowserDialog1, chosen, "OK")
             Startup.Click(f7.Button1)
-            Assert.That(f7.TextBox1.Text, [Is].EqualTo(chosen))
+            Assert.That(f7.TextBox1.Text, [Is].EqualTo(kept))
             Startup.Click(f7.Button2)
             Assert.That(f7.IsDisposed)
-            Assert.That(F.dpath, [Is].EqualTo(chosen))
-            Assert.That(IO.File.ReadAllText(file, Text.Encoding.GetEncoding("BIG5")), [Is].EqualTo(chosen & vbCrLf & "second"))
+            Assert.That(F.dpath, [Is].EqualTo(kept))
+            Assert.That(IO.File.ReadAllText(file, Text.Encoding.GetEncoding("BIG5")), [Is].EqualTo(kept & vbCrLf & "second"))
             Startup.Click(F.Label11)
             Assert.That(F.ListBox3.Items.Cast(Of String)().Single(), Does.EndWith("新歌.mp3"))
+            Startup.CellClick(F.DataGridView3, 0)
+            Assert.That({F.songname.Text, F.ft.Text}, [Is].EqualTo({"新歌", "下載 新"}))
         Finally
+            If F.playstate.Text = "play" Then Startup.Click(F.PictureBox4)
             restore()
             F.dpath = dpath
         End Try
