@@ -2,6 +2,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub DataGridView2_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
+        ' A click on the column header gives row -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 0 Then
             ' Label13 reads "資料夾" only while the grid lists folders; opening a folder sets it to
             ' that folder's name.
@@ -10,13 +12,14 @@ Partial Public Class Form1
                 ' to the item count means the add row was clicked.
                 If e.RowIndex = ListBox1.Items.Count Then
                     FolderBrowserDialog1.Description = "請選擇電腦中的音樂資料夾:"
-                    FolderBrowserDialog1.ShowDialog()
+                    If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
                     ''指定使用者選取的資料夾
                     Dim newfd As String = FolderBrowserDialog1.SelectedPath
                     newfd = Replace(newfd, "/", "\")
                     ' Each path is appended after a CRLF, so the file starts with a blank line;
-                    ' blank lines are skipped on reading.
-                    My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\folder list.txt", "" & vbCrLf & newfd, True)
+                    ' blank lines are skipped on reading. It is written in BIG5, as it is read,
+                    ' unless the file already starts with a UTF-8 mark.
+                    My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\folder list.txt", "" & vbCrLf & newfd, True, System.Text.Encoding.GetEncoding("BIG5"))
 
                     DataGridView2.Columns.Clear()
                     ListBox1.Items.Clear()
@@ -225,6 +228,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView3_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellClick
+        ' A click on the column header gives row -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
         playlist.Items.Clear()
         For ds2 As Object = 0 To ListBox3.Items.Count - 1
             playlist.Items.Add(ListBox3.Items(ds2))

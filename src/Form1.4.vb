@@ -160,10 +160,10 @@ Partial Public Class Form1
                 snt.Left = 54
             End If
 
-            ' Waits, pumping messages, until the newly assigned URL reports Ready, so the play()
-            ' below is issued only after loading; other events and handlers can run during this
-            ' wait.
-            Do Until AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsReady
+            ' Waits, pumping messages, while the newly assigned URL is loading, so the play()
+            ' below is issued only after loading, whether it ends Ready, playing or failed; other
+            ' events and handlers can run during this wait.
+            Do While AxWindowsMediaPlayer1.playState = WMPPlayState.wmppsTransitioning
                 My.Application.DoEvents()
             Loop
 
@@ -189,6 +189,7 @@ Partial Public Class Form1
     ''' is set.
     ''' </summary>
     Private Sub PictureBox5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
         playpoint.Text = Val(playpoint.Text) + 1
         ' Past the last item the index wraps to 0.
@@ -261,6 +262,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
         '上一首
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
         playpoint.Text = Val(playpoint.Text) - 1
         ' Before the first item the index wraps to the last one.

@@ -50,10 +50,10 @@ Partial Public Class Form1
 
     Private Sub PictureBox11_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox11.Click
 
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
         ' playpoint holds the playlist index as text, and Val reads non-numeric text as 0. Going
-        ' back from 0 wraps to the last item; with an empty playlist this gives -1, and the Items
-        ' lookup below throws.
+        ' back from 0 wraps to the last item.
         playpoint.Text = Val(playpoint.Text) - 1
         If Val(playpoint.Text) < 0 Then
             playpoint.Text = playlist.Items.Count - 1
@@ -168,6 +168,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub prev()
 
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
         playpoint.Text = Val(playpoint.Text) - 1
         If Val(playpoint.Text) < 0 Then
@@ -284,9 +285,9 @@ Partial Public Class Form1
 
     Private Sub PictureBox10_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox10.Click
 
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
-        ' Going past the last item wraps to 0; with an empty playlist, index 0 still does not
-        ' exist and the lookup throws.
+        ' Going past the last item wraps to 0.
         playpoint.Text = Val(playpoint.Text) + 1
 
         If Val(playpoint.Text) > playlist.Items.Count - 1 Then

@@ -6,9 +6,9 @@ Partial Public Class Form1
 
     Sub nextsong()
 
+        If playlist.Items.Count = 0 Then Exit Sub
         url = ""
-        ' playpoint holds the current index as text, and it wraps to 0 after the last item. The
-        ' playlist must not be empty, because Items(0) is read next.
+        ' playpoint holds the current index as text, and it wraps to 0 after the last item.
         playpoint.Text = Val(playpoint.Text) + 1
         If Val(playpoint.Text) > playlist.Items.Count - 1 Then playpoint.Text = 0
         AxWindowsMediaPlayer1.URL = playlist.Items(Val(playpoint.Text))
@@ -113,42 +113,48 @@ Partial Public Class Form1
         If lyurl <> "" Then
             Timer2.Enabled = False
             If Mid(lyurl, 1, 20) = "http://mojim.com/twy" Then
-                Dim dl As New System.Net.WebClient
-                Dim st As Stream = dl.OpenRead(lyurl)
-                Dim rstr As New StreamReader(st, System.Text.Encoding.GetEncoding("BIG5"))
-                Dim ss = rstr.ReadToEnd
-                rstr.Close()
-                ' The lyrics start after the fsZ div. Each split below keeps only the text before
-                ' its marker, so the block ends at the earliest LRC tag, list or closing div.
-                Dim tmpx = Split(ss, "<div id='fsZ'>")
-                Dim tmp2 = Split(tmpx(1), "[ti:")
-                Dim tmp3 = Split(tmp2(0).ToString, "[ar:")
-                Dim tmp4 = Split(tmp3(0).ToString, "[al:")
-                Dim tmp5 = Split(tmp4(0).ToString, "[by:")
-                Dim tmp6 = Split(tmp5(0).ToString, "[00:")
-                Dim tmp7 = Split(tmp6(0).ToString, "<ol><li>")
-                Dim tmp8 = Split(tmp7(0).ToString, "</div>")
-                Dim tmp9 = Replace(tmp8(0).ToString, "<dl>", "")
+                Try
+                    Dim dl As New System.Net.WebClient
+                    Dim st As Stream = dl.OpenRead(lyurl)
+                    Dim rstr As New StreamReader(st, System.Text.Encoding.GetEncoding("BIG5"))
+                    Dim ss = rstr.ReadToEnd
+                    rstr.Close()
+                    ' The lyrics start after the fsZ div. Each split below keeps only the text before
+                    ' its marker, so the block ends at the earliest LRC tag, list or closing div.
+                    Dim tmpx = Split(ss, "<div id='fsZ'>")
+                    Dim tmp2 = Split(tmpx(1), "[ti:")
+                    Dim tmp3 = Split(tmp2(0).ToString, "[ar:")
+                    Dim tmp4 = Split(tmp3(0).ToString, "[al:")
+                    Dim tmp5 = Split(tmp4(0).ToString, "[by:")
+                    Dim tmp6 = Split(tmp5(0).ToString, "[00:")
+                    Dim tmp7 = Split(tmp6(0).ToString, "<ol><li>")
+                    Dim tmp8 = Split(tmp7(0).ToString, "</div>")
+                    Dim tmp9 = Replace(tmp8(0).ToString, "<dl>", "")
 
-                tmp9 = Replace(tmp9, "<dt> ", "")
-                tmp9 = Replace(tmp9, "<dt>", "")
-                tmp9 = Replace(tmp9, "</a>", "")
-                tmp9 = Replace(tmp9, "</dt>", "")
-                tmp9 = Replace(tmp9, "</dl>", "")
-                tmp9 = Replace(tmp9, "<dd>", "")
-                ' TextBox needs CRLF for line breaks.
-                tmp9 = Replace(tmp9, "<br />", vbCrLf)
-                ' Replaces the site's trailing link with plain attribution text.
-                tmp9 = Replace(tmp9, "更多更詳盡歌詞 在 <a href=""http://mojim.com"" >※ Mojim.com　魔鏡歌詞網", "轉載自※ Mojim.com　魔鏡歌詞網")
+                    tmp9 = Replace(tmp9, "<dt> ", "")
+                    tmp9 = Replace(tmp9, "<dt>", "")
+                    tmp9 = Replace(tmp9, "</a>", "")
+                    tmp9 = Replace(tmp9, "</dt>", "")
+                    tmp9 = Replace(tmp9, "</dl>", "")
+                    tmp9 = Replace(tmp9, "<dd>", "")
+                    ' TextBox needs CRLF for line breaks.
+                    tmp9 = Replace(tmp9, "<br />", vbCrLf)
+                    ' Replaces the site's trailing link with plain attribution text.
+                    tmp9 = Replace(tmp9, "更多更詳盡歌詞 在 <a href=""http://mojim.com"" >※ Mojim.com　魔鏡歌詞網", "轉載自※ Mojim.com　魔鏡歌詞網")
 
 
-                TextBox2.Text = Trim(tmp9)
-                My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt", TextBox2.Text, False)
-                ' The blank page has no lyrics link, so its completion leaves lyurl empty.
-                WebBrowser2.Navigate("about:blank")
-                lyurl = ""
-                Label24.Visible = False
-                Timer2.Enabled = True
+                    TextBox2.Text = Trim(tmp9)
+                    My.Computer.FileSystem.WriteAllText(Environ("APPDATA") & "\Music Plaza\lyrics\" & songname.Text & ".txt", TextBox2.Text, False)
+                    ' The blank page has no lyrics link, so its completion leaves lyurl empty.
+                    WebBrowser2.Navigate("about:blank")
+                    lyurl = ""
+                    Label24.Visible = False
+                    Timer2.Enabled = True
+                Catch
+                    ' A page that does not load or holds no lyrics block leaves the lyrics empty.
+                    lyurl = ""
+                    Timer2.Enabled = True
+                End Try
             End If
 
 

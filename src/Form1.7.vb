@@ -57,6 +57,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView5_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView5.CellClick
+        ' A click on the column header gives row -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 0 Then
             ' Label28 works as the mode flag: "播放清單" means the grid lists playlists, and any other
             ' text is the open playlist's name with songs listed.
@@ -276,6 +278,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView6_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView6.CellClick
+        ' A click on the column header gives row -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
         ' Row indexes of DataGridView6 are used directly as ListBox8 indexes to fill the default
         ' search text.
         Dim sn As String = InputBox("搜尋歌曲:", "搜尋", ListBox8.Items.Item(e.RowIndex))
@@ -319,10 +323,16 @@ Partial Public Class Form1
             Dim nsn As Object = "http://www.youmaker.com/video/search?k=&cid=&sk=" & UTF8_URLEncoding(TextBox1.Text) & "&t=&flvflag=1#"
             Dim myWebClient1 As New System.Net.WebClient
             Dim myStream1 As System.IO.Stream
-            myStream1 = myWebClient1.OpenRead(nsn)
-            Dim sr As New System.IO.StreamReader(myStream1, System.Text.Encoding.UTF8)
-            Dim sno As String = sr.ReadToEnd
-            sr.Close()
+            Dim sno As String = ""
+            ' A network error is reported, and the page is taken as empty.
+            Try
+                myStream1 = myWebClient1.OpenRead(nsn)
+                Dim sr As New System.IO.StreamReader(myStream1, System.Text.Encoding.UTF8)
+                sno = sr.ReadToEnd
+                sr.Close()
+            Catch
+                MsgBox("無法連接網路.")
+            End Try
             ' Each piece after a "href=svb5-" marker starts with one result's id.
             Dim snf As String() = Split(sno, "href=svb5-")
             ' Only pieces 1, 3, 5 and so on are read. Every second marker is skipped.

@@ -130,6 +130,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView7_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView7.CellClick
+        ' A click on the column header gives row -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
 
         ' e.RowIndex must be a valid index into ListBox9. A cancelled or blank input leaves
         ' everything unchanged.
@@ -183,12 +185,17 @@ Partial Public Class Form1
             XMLL = "http://www.youmaker.com/video/search?k=&cid=&sk=" & UTF8_URLEncoding(TextBox1.Text) & "&t=&flvflag=1#"
             Dim myawk As New System.Net.WebClient
 
-            ' OpenRead blocks until the page arrives, and network errors are not caught here.
-            Dim webStream As Stream = myawk.OpenRead(XMLL)
-            Dim AllLines As New System.IO.StreamReader(webStream, System.Text.Encoding.UTF8)
+            ' OpenRead blocks until the page arrives. A network error is reported, and the page
+            ' is taken as empty.
+            Try
+                Dim webStream As Stream = myawk.OpenRead(XMLL)
+                Dim AllLines As New System.IO.StreamReader(webStream, System.Text.Encoding.UTF8)
 
-            XMLtext = AllLines.ReadToEnd()
-            AllLines.Close()
+                XMLtext = AllLines.ReadToEnd()
+                AllLines.Close()
+            Catch
+                MsgBox("無法連接網路.")
+            End Try
 
             ary = Split(XMLtext, "href=svb5-")
             ' Piece 0 is the text before the first link. Only pieces 1, 3, 5 and so on are read.

@@ -443,10 +443,10 @@ Partial Public Class Form1
         For i = 0 To ListBox2.Items.Count - 1
 
             If Not ListBox2.Items(i) = "" Then
-                ' Only the text after the first anchor with this exact id and closing ">" is used.
-                ' If that anchor is not in the page, line(1) does not exist and the call throws.
-                Dim line() As String = Split(a, "href=""http://mymedia.yam.com/m/" & ListBox2.Items(i) & """>")
-                Dim p() As String = Split(line(1).ToString, "</a>")
+                ' Only the text of the first anchor with this exact address is used, after the
+                ' ">" that ends its tag. handleing took the address from such an anchor.
+                Dim line() As String = Split(a, "href=""" & ListBox2.Items(i) & """")
+                Dim p() As String = Split(Mid(line(1).ToString, InStr(line(1).ToString, ">") + 1), "</a>")
 
                 p(0) = Replace(p(0), "yam 天空部落-影音分享-", "")
                 p(0) = Replace(p(0), " - yam 天空部落", "")
@@ -523,10 +523,11 @@ Partial Public Class Form1
             For i = 0 To line.Length - 1
 
                 ' Segment 0 is the page text before the first matching link. Each later segment
-                ' begins with the link id, which ends at the next quote.
+                ' begins with the link id, which ends at the next quote; the list keeps the
+                ' whole address, which the download button reads.
                 If i > 0 Then
                     Dim p As Object = Split(line(i).ToString, """")
-                    ListBox2.Items.Add(p(0))
+                    ListBox2.Items.Add("http://mymedia.yam.com/m/" & p(0))
                 End If
 
             Next
@@ -539,8 +540,8 @@ Partial Public Class Form1
 
     Private Sub DataGridView1_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellClick
 
-        ' A click on the header gives RowIndex -1. ListBox2.Items(-1) then throws and ends in the
-        ' Catch below.
+        ' A click on the header gives RowIndex -1, which no list holds.
+        If e.RowIndex < 0 Then Exit Sub
         If e.ColumnIndex = 1 Then
 
             Try

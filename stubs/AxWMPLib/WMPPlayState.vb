@@ -1,5 +1,6 @@
-' Stand-in for WMPLib.WMPPlayState of Windows Media Player: the states that the stand-in player
-' (AxWindowsMediaPlayer.vb) goes through.
+' Stand-in for WMPLib.WMPPlayState of Windows Media Player: the states that Form1 and the
+' stand-in player (AxWindowsMediaPlayer.vb) use. The player loads a file at once, so it is never
+' Transitioning.
 Namespace WMPLib
 
     Public Enum WMPPlayState
@@ -7,6 +8,7 @@ Namespace WMPLib
         wmppsPaused = 2
         wmppsPlaying = 3
         wmppsMediaEnded = 8
+        wmppsTransitioning = 9
         wmppsReady = 10
     End Enum
 

@@ -117,6 +117,13 @@ Public Class LyricsCoverTests
         Assert.That(IO.File.Exists(Lyrics("Search Song")), [Is].False)
         Assert.That(F.TextBox2.Text, [Is].Empty)
         Assert.That(F.Label24.Visible, [Is].True)
+        ' A lyrics page that the web engine found but that does not load (the stand-in site
+        ' answers 404) leaves the lyrics empty, and Timer2 waits for the next page.
+        Dim lyurl = GetType(MP.Form1).GetField("lyurl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        lyurl.SetValue(F, "http://mojim.com/twy100x1x1.htm")
+        Startup.Pump(3000, Function() CStr(lyurl.GetValue(F)) = "")
+        Assert.That(CStr(lyurl.GetValue(F)), [Is].Empty)
+        Assert.That(F.Timer2.Enabled And F.Label24.Visible And F.TextBox2.Text = "")
     End Sub
 
     <Test>

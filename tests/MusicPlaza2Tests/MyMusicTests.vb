@@ -23,25 +23,40 @@ Public Class MyMusicTests
 
     <Test>
     Public Sub FoldersAddOneThroughTheDialogAndOpenItsSongs()
-        Dim album = IO.Path.Combine(Startup.Root, "mm-album")
+        Dim album = IO.Path.Combine(Startup.Root, "mm-專輯")
         Startup.Song(album, "A")
         Startup.Song(album, "B")
-        Write("folder list.txt", "")
+        Write("folder list.txt", "C:\老歌")
         Startup.Click(F.Label4)
-        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"+新增資料夾"}))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "+新增資料夾"}))
+        Startup.HeaderClick(F.DataGridView2)
         F.FolderBrowserDialog1.SelectedPath = album
         Startup.Answer()
-        Startup.CellClick(F.DataGridView2, 0)
-        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), Does.Contain(album.Replace("/", "\")))
-        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"mm-album", "+新增資料夾"}))
+        Startup.CellClick(F.DataGridView2, 1)
+        Dim list = IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5)
+        Assert.That(list, [Is].EqualTo("C:\老歌" & vbCrLf & album.Replace("/", "\")))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "mm-專輯", "+新增資料夾"}))
+        ' Cancelling the dialog adds nothing, though it still holds the last folder.
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               Startup.Descendants(d).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.Cancel).PerformClick()
+                           End Sub
+        t.Start()
+        Startup.CellClick(F.DataGridView2, 2)
+        Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), [Is].EqualTo(list))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "mm-專輯", "+新增資料夾"}))
         F.PictureBox2.Image = Nothing
-        Startup.CellClick(F.DataGridView2, 0)
+        Startup.CellClick(F.DataGridView2, 1)
         Assert.That(Rows(F.DataGridView2).OrderBy(Function(s) s), [Is].EqualTo({"A", "B"}))
         Assert.That(F.Label14.Text, [Is].EqualTo(album.Replace("/", "\") & vbCrLf & "2首歌曲"))
         Assert.That(F.PictureBox2.Visible And F.PictureBox2.Image IsNot Nothing)
+        Startup.HeaderClick(F.DataGridView2)
         Startup.Click(F.Label15)
         Assert.That(F.Label13.Text, [Is].EqualTo("資料夾"))
-        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"mm-album", "+新增資料夾"}))
+        Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "mm-專輯", "+新增資料夾"}))
     End Sub
 
     <Test>
@@ -65,6 +80,7 @@ Public Class MyMusicTests
             Startup.Click(F.Label11)
             Assert.That(Rows(F.DataGridView3), [Is].EqualTo({"new", "mid", "old"}))
             Assert.That(F.Label17.Text, [Is].EqualTo(dl & vbCrLf & "3首歌曲"))
+            Startup.HeaderClick(F.DataGridView3)
             Startup.CellClick(F.DataGridView3, 0)
             Assert.That({F.songname.Text, F.ft.Text, F.TextBox2.Text}, [Is].EqualTo({"new", "mm-dl", "新 words"}))
             Assert.That(F.PictureBox8.Image.Size, [Is].EqualTo(New Size(30, 10)))
@@ -86,6 +102,7 @@ Public Class MyMusicTests
         Startup.Click(F.Label4)
         Startup.Click(F.plt)
         Assert.That(Rows(F.DataGridView5).Last(), [Is].EqualTo("+ 新增播放清單"))
+        Startup.HeaderClick(F.DataGridView5)
         Startup.Answer("mm new")
         Startup.CellClick(F.DataGridView5, F.ListBox7.Items.Count)
         Dim file = IO.Path.Combine(Data, "playlist", "mm new.txt")
@@ -103,6 +120,7 @@ Public Class MyMusicTests
         Assert.That(IO.File.ReadAllText(file, BIG5), [Is].EqualTo(vbCrLf & sunny))
         Assert.That(Rows(F.DataGridView5), [Is].EqualTo({"晴天", "+ 新增歌曲"}))
         Assert.That(F.Label27.Text, [Is].EqualTo("mm new" & vbNewLine & "1首歌曲"))
+        Startup.HeaderClick(F.DataGridView5)
         Startup.Click(F.Label26)
         Assert.That(F.Label28.Text, [Is].EqualTo("播放清單"))
         Assert.That(Rows(F.DataGridView5).Last(), [Is].EqualTo("+ 新增播放清單"))

@@ -64,6 +64,9 @@ Public Class OnlineTests
         Assert.That(F.DataGridView7.Visible And Not F.DataGridView6.Visible)
         Assert.That(F.Label33.BackColor, [Is].EqualTo(Color.Black))
         Assert.That(Rows(F.DataGridView7), [Is].EqualTo({"Let It Be", "Hello", "Yesterday"}))
+        Startup.HeaderClick(F.DataGridView7)
+        Startup.HeaderClick(F.DataGridView6)
+        Assert.That(Seen, [Is].Empty)
         Startup.CellClick(F.DataGridView7, 0)
         Assert.That(F.webm.Visible And Not F.home.Visible)
         Assert.That(Rows(F.DataGridView1), [Is].EqualTo({"Let It Be"}))
@@ -81,6 +84,23 @@ Public Class OnlineTests
         Assert.That(F.TextBox1.Text, [Is].EqualTo("晴天"))
         Assert.That(Rows(F.DataGridView1), [Is].EqualTo({"晴天"}))
         Assert.That(F.DataGridView1.Rows(0).Cells(1).FormattedValue, [Is].EqualTo("下載"))
+        Assert.That(F.PictureBox1.Visible, [Is].False)
+        ' With the site out of reach (a closed port as the proxy), a row of either chart says so
+        ' and lists nothing.
+        Dim closed As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        closed.Start()
+        Dim port = CType(closed.LocalEndpoint, Net.IPEndPoint).Port
+        closed.Stop()
+        Dim proxy = Net.WebRequest.DefaultWebProxy
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", port)
+        Try
+            Startup.CellClick(F.DataGridView6, 2)
+            Startup.CellClick(F.DataGridView7, 0)
+        Finally
+            Net.WebRequest.DefaultWebProxy = proxy
+        End Try
+        Assert.That(Seen.Skip(3).Where(Function(s) s.Contains("無法連接網路.")).Count, [Is].EqualTo(2))
+        Assert.That(Rows(F.DataGridView1), [Is].Empty)
         Assert.That(F.PictureBox1.Visible, [Is].False)
     End Sub
 

@@ -86,10 +86,10 @@ Public Class PlaybackTests
         made.Clear()
     End Sub
 
-    ' ---- Job 13, rule: play and pause do nothing while the player has no song ----
+    ' ---- Job 13, rule: play, pause, next and previous do nothing while the player has no song ----
 
     <Test, Order(1)>
-    Public Sub PlayAndPauseDoNothingWhileNoSongIsLoaded()
+    Public Sub PlayPauseNextAndPreviousDoNothingWhileNoSongIsLoaded()
         ' A newly made Form1 has a player that was never given a song, whatever earlier tests
         ' did with the shared one.
         Using fresh As New MP.Form1()
@@ -110,6 +110,11 @@ Public Class PlaybackTests
         Startup.Click(form.PictureBox4)
         Startup.Click(form.PictureBox9)
         form.play()
+        For Each button In {form.PictureBox5, form.PictureBox6, form.PictureBox10, form.PictureBox11}
+            Startup.Click(button)
+        Next
+        form.prev()
+        form.nextsong()
         Startup.Pump(100)
         Assert.That(form.playstate.Text, [Is].EqualTo(state))
         Assert.That(form.PictureBox4.Image, [Is].SameAs(icon4))

@@ -113,6 +113,13 @@ Public Class Startup
         Fire(grid, "OnCellClick", New DataGridViewCellEventArgs(column, row))
     End Sub
 
+    ''' <summary>Raises a grid's CellClick with row -1, as Windows does for a click on a column header (Mono raises none).</summary>
+    Public Shared Sub HeaderClick(grid As DataGridView)
+        Dim key = GetType(DataGridView).GetField("CellClickEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim events = CType(GetType(System.ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(grid), System.ComponentModel.EventHandlerList)
+        events(key).DynamicInvoke(grid, New DataGridViewCellEventArgs(0, -1))
+    End Sub
+
     ''' <summary>
     ''' Answers the next modal dialog (InputBox, MsgBox, folder dialog): types text into its text
     ''' box if given, then presses its OK button. Returns what the dialog said once answered.
@@ -135,7 +142,7 @@ Public Class Startup
         Dim seen = d.Text & " " & String.Join(" ", d.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Where(Function(fi) fi.FieldType Is GetType(String)).Select(Function(fi) CStr(fi.GetValue(d))))
         Dim all = Descendants(d)
         If text IsNot Nothing Then all.OfType(Of TextBox)().First().Text = text
-        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK)
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text = "OK")
         If ok Is Nothing Then ok = all.OfType(Of Button)().First()
         ok.PerformClick()
         Return seen
