@@ -111,10 +111,10 @@ Partial Public Class Form1
                     Catch : End Try
 
                     Try
-                        ' Cuts from the first "(" to the end of the name, e.g. "Song (Live)"
+                        ' Cuts from the first "(" through the last ")", e.g. "Song (Live)"
                         ' becomes "Song ". With no "(", InStr gives 0, Mid throws and the name
                         ' stays as it is.
-                        samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")")), "")
+                        samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")") - InStr(samamana, "(") + 2), "")
                     Catch : End Try
                     ' The search is limited to mojim.com, with the name sent UTF-8 encoded.
                     WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(samamana))
@@ -258,7 +258,7 @@ Partial Public Class Form1
             Catch : End Try
 
             Try
-                samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")")), "")
+                samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")") - InStr(samamana, "(") + 2), "")
             Catch : End Try
             WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(samamana))
         End If

@@ -113,9 +113,9 @@ Partial Public Class Form1
 
                 Try
                     ' Strips the first "(" through the last ")" from the title. Example: "Song
-                    ' (Live)" has "(" at 6 and ")" at 11, so Mid(ti, 6, 11 - 1) gives "(Live)",
+                    ' (Live)" has "(" at 6 and ")" at 11, so Mid(ti, 6, 11 - 6 + 1) gives "(Live)",
                     ' leaving "Song ". With no "(" the start is 0, Mid throws, and ti is kept.
-                    ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")")), "")
+                    ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")") - InStr(ti, "(") + 2), "")
                 Catch
                 End Try
                 WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " + UTF8_URLEncoding(ti))
@@ -222,7 +222,7 @@ Partial Public Class Form1
             End Try
 
             Try
-                ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")")), "")
+                ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")") - InStr(ti, "(") + 2), "")
             Catch
             End Try
             WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " + UTF8_URLEncoding(ti))
@@ -295,7 +295,7 @@ Partial Public Class Form1
             Catch
             End Try
             Try
-                ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")")), "")
+                ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")") - InStr(ti, "(") + 2), "")
             Catch
             End Try
             WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " + UTF8_URLEncoding(ti))

@@ -104,11 +104,11 @@ Partial Public Class Form1
 
             End Try
             Try
-                ' Removes the text from the first "(" through to the end of the Mid span; for
-                ' example, "Song (Live)" gives Mid(s, 6, 11 - 1) = "(Live)", leaving "Song ". With
+                ' Removes the text from the first "(" through the last ")"; for
+                ' example, "Song (Live)" gives Mid(s, 6, 11 - 6 + 1) = "(Live)", leaving "Song ". With
                 ' no "(", InStr returns 0, so Mid throws, the catch runs and the title is searched
                 ' unchanged.
-                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")")), "")
+                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")") - InStr(sss, "(") + 2), "")
             Catch ex As Exception
 
             End Try
@@ -211,7 +211,7 @@ Partial Public Class Form1
 
             End Try
             Try
-                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")")), "")
+                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")") - InStr(sss, "(") + 2), "")
             Catch ex As Exception
 
             End Try
@@ -327,7 +327,7 @@ Partial Public Class Form1
 
             End Try
             Try
-                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")")), "")
+                sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")") - InStr(sss, "(") + 2), "")
             Catch ex As Exception
 
             End Try

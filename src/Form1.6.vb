@@ -43,10 +43,10 @@ Partial Public Class Form1
             End Try
 
             Try
-                ' Removes from the first "(" for Len minus the position of the last ")" counted
-                ' from the end. "Song (Live)" gives "Song " and "A (B) C" gives "A C". With no
+                ' Removes from the first "(" through the last ")". "Song (Live)" gives "Song "
+                ' and "A (B) C" gives "A  C". With no
                 ' "(", Mid gets start 0 and throws, and the name is kept.
-                mtk = Replace(mtk, Mid(mtk, InStr(mtk, "("), Len(mtk) - InStr(StrReverse(mtk), ")")), "")
+                mtk = Replace(mtk, Mid(mtk, InStr(mtk, "("), Len(mtk) - InStr(StrReverse(mtk), ")") - InStr(mtk, "(") + 2), "")
             Catch
 
             End Try

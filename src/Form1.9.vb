@@ -224,12 +224,11 @@ Partial Public Class Form1
         ' The MB figure is the KB figure divided by 1000. For example, spdbk 5000 shows as "5
         ' MB/S".
         Dim spdM As Single = spdb
-        ' A value of exactly 1024 matches neither branch, so the label keeps its last text.
-        If spdbk < 1024 Then
+        If spdbk < 1000 Then
             ' Mid keeps only the first three characters, so 123.456 shows as "123" and 5.25 shows
             ' as "5.2".
             Label35.Text = Mid(spdbk, 1, 3) & " KB/S"
-        ElseIf spdbk > 1024 Then
+        ElseIf spdbk >= 1000 Then
             Label35.Text = Mid(spdM, 1, 3) & " MB/S"
         End If
     End Sub

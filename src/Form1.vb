@@ -145,6 +145,7 @@ Partial Public Class Form1
             Dim ms As New IO.MemoryStream()
             Dim bmp As New Drawing.Bitmap(My.Resources.vinyl_record)
             bmp.Save(ms, System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp.Dispose()
             Dim bytes As Byte() = New Byte(ms.Length - 1) {}
             ms.Position = 0
             ms.Read(bytes, 0, CInt(ms.Length))
@@ -408,9 +409,10 @@ Partial Public Class Form1
             ' brings every code into the range 0 to &HFFFF before the bit tests.
             If (uch < 0) Then uch = uch + &H10000
 
-            ' Codes below &H80 are copied as they are, without any percent escape.
+            ' Codes below &H80 are copied as they are, except those that a URL reserves, such as
+            ' "&", "#" and "+", and spaces, which take their percent escape.
             If ((uch And &HFF80) = &H0) Then
-                szRet = szRet & wch
+                szRet = szRet & Uri.EscapeDataString(wch)
             ElseIf ((uch And &HF800) = &H0) Then
                 ' Two byte form for codes &H80 to &H7FF. For example, U+00E9 (233) gives 233 \ 64
                 ' = 3 Or &HC0 = C3 and 233 And &H3F = &H29 Or &H80 = A9, so "%C3%A9". Every byte

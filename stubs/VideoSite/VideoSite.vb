@@ -90,8 +90,7 @@ Module VideoSite
         Return Songs.FirstOrDefault(Function(s) s.Id.ToString() = id)
     End Function
 
-    ' The value of sk, UTF-8 percent-encoded. The program puts ASCII in as it is, so the words may
-    ' hold "&": the value runs up to "&t=", the parameter that follows it.
+    ' The value of sk, UTF-8 percent-encoded: it runs up to "&t=", the parameter that follows it.
     Private Function SearchWords(query As String) As String
         Dim start As Integer = query.IndexOf("sk=")
         If start < 0 Then Return ""
