@@ -104,8 +104,8 @@ Partial Public Class Form1
 
             End Try
             Try
-                ' Removes the text from the first "(" through the last ")"; for
-                ' example, "Song (Live)" gives Mid(s, 6, 11 - 6 + 1) = "(Live)", leaving "Song ". With
+                ' Removes the text from the first "(" through the last ")"; for example, "Song
+                ' (Live)" gives Mid(s, 6, 11 - 6 + 1) = "(Live)", leaving "Song ". With
                 ' no "(", InStr returns 0, so Mid throws, the catch runs and the title is searched
                 ' unchanged.
                 sss = Replace(sss, Mid(sss, InStr(sss, "("), Len(sss) - InStr(StrReverse(sss), ")") - InStr(sss, "(") + 2), "")

@@ -44,8 +44,8 @@ Partial Public Class Form1
 
             Try
                 ' Removes from the first "(" through the last ")". "Song (Live)" gives "Song "
-                ' and "A (B) C" gives "A  C". With no
-                ' "(", Mid gets start 0 and throws, and the name is kept.
+                ' and "A (B) C" gives "A  C". With no "(", Mid gets start 0 and throws, and the
+                ' name is kept.
                 mtk = Replace(mtk, Mid(mtk, InStr(mtk, "("), Len(mtk) - InStr(StrReverse(mtk), ")") - InStr(mtk, "(") + 2), "")
             Catch
 

@@ -171,10 +171,10 @@ Partial Public Class Form1
 
                         End Try
                         Try
-                            ' Cuts from the first "(" through the last ")", e.g. "Song (Live)" has length 11,
-                            ' "(" at 6, ")" at 1 from the end, so Mid(6, 11 - 1 - 6 + 2) removes "(Live)" and
-                            ' leaves "Song ". With no "(", Mid gets start 0 and throws, so the
-                            ' name is kept.
+                            ' Cuts from the first "(" through the last ")", e.g. "Song (Live)"
+                            ' has length 11, "(" at 6, ")" at 1 from the end, so Mid(6, 11 - 1 -
+                            ' 6 + 2) removes "(Live)" and leaves "Song ". With no "(", Mid gets
+                            ' start 0 and throws, so the name is kept.
                             tempsn = Replace(tempsn, Mid(tempsn, InStr(tempsn, "("), Len(tempsn) - InStr(StrReverse(tempsn), ")") - InStr(tempsn, "(") + 2), "")
                         Catch
 
