@@ -1,9 +1,9 @@
-' Jobs 12 (play a song), 13 (playback) and 14 (animations) of shared/JOBS.md, through Form1's
-' default instance. Songs are played from playlists: a playlist file lists the songs with
-' Windows "\" paths, plt opens the playlists and a row of DataGridView5 plays one. The media
-' player stand-in makes a song last size / 16000 seconds, so 1,600 bytes end in 0.1 s and
-' 160,000 bytes play for 10 s. Every picture in the resources is the same placeholder here, so
-' an icon is checked by a new picture being set, not by what it shows.
+' Playing a song, playback and the animations, through Form1's default instance. Songs are played
+' from playlists: a playlist file lists the songs with Windows "\" paths, plt opens the playlists
+' and a row of DataGridView5 plays one. The media player stand-in makes a song last size / 16000
+' seconds, so 1,600 bytes end in 0.1 s and 160,000 bytes play for 10 s. Every picture in the
+' resources is the same placeholder here, so an icon is checked by a new picture being set, not by
+' what it shows.
 Imports System.Text
 Imports WMPLib
 Imports MP = Music_Plaza_2.Music_Plaza_2_1
@@ -86,7 +86,7 @@ Public Class PlaybackTests
         made.Clear()
     End Sub
 
-    ' ---- Job 13, rule: play, pause, next and previous do nothing while the player has no song ----
+    ' ---- Play, pause, next and previous do nothing while the player has no song ----
 
     <Test, Order(1)>
     Public Sub PlayPauseNextAndPreviousDoNothingWhileNoSongIsLoaded()
@@ -123,7 +123,7 @@ Public Class PlaybackTests
         Assert.That(form.AxWindowsMediaPlayer1.URL, [Is].EqualTo(""))
     End Sub
 
-    ' ---- Job 12 ----
+    ' ---- Playing a song ----
 
     <Test>
     Public Sub ASongRowOfAPlaylistPlaysItAndShowsItsNameFolderCoverAndLyrics()
@@ -164,7 +164,7 @@ Public Class PlaybackTests
         Assert.That(F.Label24.Visible, [Is].True)
     End Sub
 
-    ' ---- Job 13 ----
+    ' ---- Playback ----
 
     <Test>
     Public Sub BothPlayPauseButtonsPauseAndResume()
@@ -269,7 +269,7 @@ Public Class PlaybackTests
         End Try
     End Sub
 
-    ' ---- Job 14 ----
+    ' ---- Animations ----
 
     ''' <summary>Waits until the record is home (x 126) and still.</summary>
     Private Sub RecordAtRest()
