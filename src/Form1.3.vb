@@ -61,7 +61,7 @@ Partial Public Class Form1
 
                     ' The folder path is kept here because ListBox1 is cleared before GetFileList
                     ' needs it.
-                    Dim dddd As Object = ListBox1.Items(zz)
+                    Dim folder As Object = ListBox1.Items(zz)
                     DataGridView2.Columns.Clear()
                     ListBox1.Items.Clear()
                     ' These shifts add to the current layout; Label15_Click puts back fixed
@@ -70,7 +70,7 @@ Partial Public Class Form1
                     DataGridView2.Left += PictureBox2.Width
                     Label15.Visible = True
                     Label13.Left += Label15.Width
-                    GetFileList(dddd, "*.mp3", ListBox1, False)
+                    GetFileList(folder, "*.mp3", ListBox1, False)
                     DataGridView2.ColumnCount = 1
                     DataGridView2.Columns(0).Name = "Music"
                     DataGridView2.Columns(0).Width = DataGridView2.Width - 5
@@ -81,7 +81,7 @@ Partial Public Class Form1
                         ' Replace is case-sensitive, so "Song.MP3" keeps its extension.
                         DataGridView2.Rows.Add(Replace(dabc(dabc.Length - 1).ToString, ".mp3", ""))
                     Next
-                    Label14.Text = dddd & vbCrLf & ListBox1.Items.Count & "首歌曲"
+                    Label14.Text = folder & vbCrLf & ListBox1.Items.Count & "首歌曲"
                 End If
             Else
                 ' Playback reads from playlist, with playpoint holding the current index as text.
@@ -103,21 +103,21 @@ Partial Public Class Form1
                     TextBox2.Text = Trim(bc)
                     Label24.Visible = False
                 Else
-                    Dim samamana As Object = songname.Text
-                    Dim ew As Object = Split(songname.Text, ".")
+                    Dim ti As Object = songname.Text
+                    Dim ts As Object = Split(songname.Text, ".")
 
                     Try
-                        samamana = songname.Text
+                        ti = songname.Text
                     Catch : End Try
 
                     Try
                         ' Cuts from the first "(" through the last ")", e.g. "Song (Live)"
                         ' becomes "Song ". With no "(", InStr gives 0, Mid throws and the name
                         ' stays as it is.
-                        samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")") - InStr(samamana, "(") + 2), "")
+                        ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")") - InStr(ti, "(") + 2), "")
                     Catch : End Try
                     ' The search is limited to mojim.com, with the name sent UTF-8 encoded.
-                    WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(samamana))
+                    WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(ti))
                 End If
                 Try
                     ' The cover is cover.jpg in the song's folder; any load failure falls back to
@@ -249,18 +249,18 @@ Partial Public Class Form1
             TextBox2.Text = Trim(bc)
             Label24.Visible = False
         Else
-            Dim samamana As Object = songname.Text
-            Dim ew As Object = Split(songname.Text, ".")
+            Dim ti As Object = songname.Text
+            Dim ts As Object = Split(songname.Text, ".")
             Try
                 ' Keeps only the text after the first ".", e.g. "01.Song" becomes "Song". With no
-                ' "." ew(1) is out of range and the full name is kept.
-                samamana = ew(1).ToString
+                ' "." ts(1) is out of range and the full name is kept.
+                ti = ts(1).ToString
             Catch : End Try
 
             Try
-                samamana = Replace(samamana, Mid(samamana, InStr(samamana, "("), Len(samamana) - InStr(StrReverse(samamana), ")") - InStr(samamana, "(") + 2), "")
+                ti = Replace(ti, Mid(ti, InStr(ti, "("), Len(ti) - InStr(StrReverse(ti), ")") - InStr(ti, "(") + 2), "")
             Catch : End Try
-            WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(samamana))
+            WebBrowser2.Navigate("https://www.google.com.tw/#q=site:mojim.com " & UTF8_URLEncoding(ti))
         End If
         Dim path() As String = Split(AxWindowsMediaPlayer1.URL.ToString, "\")
 

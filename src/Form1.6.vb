@@ -93,10 +93,10 @@ Partial Public Class Form1
         ' page is done.
         If WebBrowser2.ReadyState = WebBrowserReadyState.Complete Then
             Try
-                Dim wctmppp = WebBrowser2.Document.Body.InnerHtml
+                Dim page = WebBrowser2.Document.Body.InnerHtml
                 ' The first mojim "twy" link on the results page is taken. With no such link,
                 ' tmp3(1) throws and lyurl stays empty.
-                Dim tmp3 = Split(wctmppp, "href=""http://mojim.com/twy")
+                Dim tmp3 = Split(page, "href=""http://mojim.com/twy")
                 Dim tmp4 = Split(tmp3(1).ToString, """")
 
                 ' The first link found wins until Timer2 takes it and clears lyurl.

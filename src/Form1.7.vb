@@ -12,7 +12,7 @@ Partial Public Class Form1
     ''' Shows the playlist panel and rebuilds the grid as the list of saved playlists, one row per
     ''' .txt file.
     ''' </summary>
-    Private Sub Label26_Click(sender As System.Object, e As System.EventArgs) Handles plt.Click
+    Private Sub plt_Click(sender As System.Object, e As System.EventArgs) Handles plt.Click
         Label10.BackColor = Color.DimGray
         Label11.BackColor = Color.Gray
         plt.BackColor = Color.Black
@@ -73,7 +73,7 @@ Partial Public Class Form1
                     Dim J As String = Replace(s(s.Length - 1), ".txt", "")
                     Label28.Text = J
                     Label26.Visible = True
-                    ' These shifts are relative, so they pile up if applied twice; Label26_Click_1
+                    ' These shifts are relative, so they pile up if applied twice; Label26_Click
                     ' undoes them by setting the absolute values 21, 732 and 18 again.
                     Label28.Left += Label26.Width
                     ListBox7.Items.Clear()
@@ -242,7 +242,7 @@ Partial Public Class Form1
     ''' Returns from an open playlist to the playlist list and restores the layout that the cell
     ''' click shifted.
     ''' </summary>
-    Private Sub Label26_Click_1(sender As System.Object, e As System.EventArgs) Handles Label26.Click
+    Private Sub Label26_Click(sender As System.Object, e As System.EventArgs) Handles Label26.Click
         ListBox7.Items.Clear()
         DataGridView5.Columns.Clear()
         GetFileList(Environ("APPDATA") + "\Music Plaza\playlist\", "*.txt", ListBox7, False)
@@ -338,7 +338,7 @@ Partial Public Class Form1
             ' Only pieces 1, 3, 5 and so on are read. Every second marker is skipped.
             For index As Integer = 1 To snf.Length - 1 Step 2
                 Dim n As Object
-                Dim snt As String()
+                Dim notopen As String()
                 Dim title As String()
                 Dim ntl As String()
                 Dim snntl As String()
@@ -348,8 +348,8 @@ Partial Public Class Form1
                 ' Pieces that contain the (非公開) marker split into two parts and are skipped. snn
                 ' becomes True only when index 1 throws, meaning the marker is absent.
                 Try
-                    snt = Split(snf(index).ToString, "<span class=""notopen"">(非公開)</span>")
-                    n = snt(1).ToString
+                    notopen = Split(snf(index).ToString, "<span class=""notopen"">(非公開)</span>")
+                    n = notopen(1).ToString
                 Catch
                     snn = True
                 End Try

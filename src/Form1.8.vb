@@ -137,7 +137,7 @@ Partial Public Class Form1
         ' everything unchanged.
         Dim str As Object = InputBox("搜尋歌曲:", "搜尋", ListBox9.Items(e.RowIndex))
         Dim ary() As String          '間隔資料後，以陣列儲存(檔頭)
-        Dim XMLL, data As Object
+        Dim address, notopen As Object
 
         If Trim(str) <> vbNullString Then
             webbrowser1.Navigate("about:blank")
@@ -178,26 +178,26 @@ Partial Public Class Form1
             Application.DoEvents()
             Me.data.Text = "youmaker"
 
-            Dim XMLtext As String
+            Dim page As String
             Dim test As Boolean
 
             'youmaker
-            XMLL = "http://www.youmaker.com/video/search?k=&cid=&sk=" & UTF8_URLEncoding(TextBox1.Text) & "&t=&flvflag=1#"
-            Dim myawk As New System.Net.WebClient
+            address = "http://www.youmaker.com/video/search?k=&cid=&sk=" & UTF8_URLEncoding(TextBox1.Text) & "&t=&flvflag=1#"
+            Dim client As New System.Net.WebClient
 
             ' OpenRead blocks until the page arrives. A network error is reported, and the page
             ' is taken as empty.
             Try
-                Dim webStream As Stream = myawk.OpenRead(XMLL)
+                Dim webStream As Stream = client.OpenRead(address)
                 Dim AllLines As New System.IO.StreamReader(webStream, System.Text.Encoding.UTF8)
 
-                XMLtext = AllLines.ReadToEnd()
+                page = AllLines.ReadToEnd()
                 AllLines.Close()
             Catch
                 MsgBox("無法連接網路.")
             End Try
 
-            ary = Split(XMLtext, "href=svb5-")
+            ary = Split(page, "href=svb5-")
             ' Piece 0 is the text before the first link. Only pieces 1, 3, 5 and so on are read.
             For i = 1 To ary.Length - 1 Step 2
 
@@ -205,7 +205,7 @@ Partial Public Class Form1
                 Try
                     ' Without the private marker there is no piece 1, so the catch sets test to
                     ' True. Only entries lacking the marker are listed.
-                    data = Split(ary(i).ToString, "<span class=""notopen"">(非公開)</span>")(1).ToString
+                    notopen = Split(ary(i).ToString, "<span class=""notopen"">(非公開)</span>")(1).ToString
                 Catch
                     test = True
                 End Try

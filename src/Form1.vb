@@ -12,7 +12,7 @@ Partial Public Class Form1
     Private WithEvents web, download As Net.WebClient
     Private Const CS_DROPSHADOW As Integer = 131072
     Private Const GCL_STYLE As Integer = -26
-    Private a, index As Object
+    Private html, index As Object
 
     Public Declare Function SetClassLong Lib "user32" Alias "SetClassLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
     Public Declare Function GetClassLong Lib "user32" Alias "GetClassLongA" (ByVal hwnd As Integer, ByVal nIndex As Integer) As Integer
@@ -447,7 +447,7 @@ Partial Public Class Form1
             If Not ListBox2.Items(i) = "" Then
                 ' Only the text of the first anchor with this exact address is used, after the
                 ' ">" that ends its tag. handleing took the address from such an anchor.
-                Dim line() As String = Split(a, "href=""" & ListBox2.Items(i) & """")
+                Dim line() As String = Split(html, "href=""" & ListBox2.Items(i) & """")
                 Dim p() As String = Split(Mid(line(1).ToString, InStr(line(1).ToString, ">") + 1), "</a>")
 
                 p(0) = Replace(p(0), "yam 天空部落-影音分享-", "")
@@ -511,13 +511,13 @@ Partial Public Class Form1
 
     Public Sub handleing()
 
-        ' The whole body is kept in a, because getname searches it again for each id.
-        a = webbrowser1.Document.Body.InnerHtml
+        ' The whole body is kept in html, because getname searches it again for each id.
+        html = webbrowser1.Document.Body.InnerHtml
 
-        a = Replace(a, "</em>", "")
-        a = Replace(a, "<em>", "")
+        html = Replace(html, "</em>", "")
+        html = Replace(html, "<em>", "")
 
-        Dim line() As String = Split(a, "href=""http://mymedia.yam.com/m/")
+        Dim line() As String = Split(html, "href=""http://mymedia.yam.com/m/")
 
         '第一次排除網頁中其他連接
         If ListBox2.Items.Count = 0 Then

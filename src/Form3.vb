@@ -217,10 +217,10 @@ Public Class Form3
         ' Only fixed and removable drives are listed. Drive.Name "C:\" is shown as "C:" inside the
         ' label that Button1_Click later strips.
         For Each Drive In My.Computer.FileSystem.Drives
-            Dim DriveInjection As IO.DriveInfo = My.Computer.FileSystem.GetDriveInfo(Drive.Name)
-            If DriveInjection.DriveType = IO.DriveType.Fixed Then
+            Dim Info As IO.DriveInfo = My.Computer.FileSystem.GetDriveInfo(Drive.Name)
+            If Info.DriveType = IO.DriveType.Fixed Then
                 CheckedListBox1.Items.Add("本機磁碟(" & Replace(Drive.Name, "\", "") & ")")
-            ElseIf DriveInjection.DriveType = IO.DriveType.Removable Then
+            ElseIf Info.DriveType = IO.DriveType.Removable Then
                 CheckedListBox1.Items.Add("卸除式磁碟(" & Replace(Drive.Name, "\", "") & ")")
             End If
         Next
