@@ -188,8 +188,7 @@ Partial Public Class Form1
             ' The last segment after "\" is taken, e.g. "D:\Music\Rock" gives "Rock". A path
             ' ending in "\" gives an empty name.
             insert(0) = road(road.length() - 1)
-            Dim colors As String() = insert
-            DataGridView2.Rows.Add(colors)
+            DataGridView2.Rows.Add(insert)
 x:
         Next
         ' The add-folder row is always last, at the row index equal to the number of listed

@@ -41,27 +41,25 @@ Partial Public Class Form1
                             ' Only the last path part is shown, e.g. "D:\Music\Jazz" shows "Jazz";
                             ' a path ending in "\" shows an empty name.
                             ee(0) = dd(dd.length - 1)
-                            Dim ff() As String = ee
-                            DataGridView2.Rows.Add(ff)
+                            DataGridView2.Rows.Add(ee)
                         End If
                     Next
                     ' The add row goes last so its index equals ListBox1.Items.Count.
                     DataGridView2.Rows.Add("+新增資料夾")
                 Else
-                    Dim zz As Double = Val(e.RowIndex.ToString)
-                    Dim ee() As String = Split(ListBox1.Items(Val(e.RowIndex.ToString)), "\")
+                    Dim ee() As String = Split(ListBox1.Items(e.RowIndex), "\")
                     Label13.Text = ee(ee.Length - 1).ToString
                     PictureBox2.Visible = True
                     Label14.Visible = True
-                    If My.Computer.FileSystem.FileExists(ListBox1.Items(Val(e.RowIndex.ToString)) & "\cover.jpg") Then
-                        PictureBox2.Image = Image.FromFile(ListBox1.Items(Val(e.RowIndex.ToString)) & "\cover.jpg")
+                    If My.Computer.FileSystem.FileExists(ListBox1.Items(e.RowIndex) & "\cover.jpg") Then
+                        PictureBox2.Image = Image.FromFile(ListBox1.Items(e.RowIndex) & "\cover.jpg")
                     Else
                         PictureBox2.Image = My.Resources.vinyl_record
                     End If
 
                     ' The folder path is kept here because ListBox1 is cleared before GetFileList
                     ' needs it.
-                    Dim folder As Object = ListBox1.Items(zz)
+                    Dim folder As Object = ListBox1.Items(e.RowIndex)
                     DataGridView2.Columns.Clear()
                     ListBox1.Items.Clear()
                     ' These shifts add to the current layout; Label15_Click puts back fixed
@@ -90,8 +88,8 @@ Partial Public Class Form1
                     playlist.Items.Add(ListBox1.Items(ds2))
                 Next
 
-                playpoint.Text = (Val(e.RowIndex.ToString))
-                Dim d2 = Split(ListBox1.Items(Val(e.RowIndex.ToString)), "\")
+                playpoint.Text = e.RowIndex
+                Dim d2 = Split(ListBox1.Items(e.RowIndex), "\")
                 songname.Text = Replace(d2(d2.length - 1), ".mp3", "")
                 AxWindowsMediaPlayer1.URL = playlist.Items(Val(playpoint.Text))
                 AxWindowsMediaPlayer1.Ctlcontrols.play()
@@ -104,11 +102,6 @@ Partial Public Class Form1
                     Label24.Visible = False
                 Else
                     Dim ti As Object = songname.Text
-                    Dim ts As Object = Split(songname.Text, ".")
-
-                    Try
-                        ti = songname.Text
-                    Catch : End Try
 
                     Try
                         ' Cuts from the first "(" through the last ")", e.g. "Song (Live)"
@@ -183,8 +176,7 @@ Partial Public Class Form1
                 Dim dd = Split(bb(cc), "\")
                 Dim ee(0) As String
                 ee(0) = dd(dd.length - 1)
-                Dim ff() As String = ee
-                DataGridView2.Rows.Add(ff)
+                DataGridView2.Rows.Add(ee)
             End If
         Next
         DataGridView2.Rows.Add("+新增資料夾")
@@ -235,8 +227,8 @@ Partial Public Class Form1
             playlist.Items.Add(ListBox3.Items(ds2))
         Next
 
-        playpoint.Text = (Val(e.RowIndex.ToString))
-        Dim d2 As Object = Split(ListBox3.Items(Val(e.RowIndex.ToString)), "\")
+        playpoint.Text = e.RowIndex
+        Dim d2 As Object = Split(ListBox3.Items(e.RowIndex), "\")
         songname.Text = Replace(d2(d2.length - 1), ".mp3", "")
         AxWindowsMediaPlayer1.URL = playlist.Items(Val(playpoint.Text))
         AxWindowsMediaPlayer1.Ctlcontrols.play()

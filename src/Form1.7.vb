@@ -143,9 +143,9 @@ Partial Public Class Form1
                     Next
                     ' playpoint keeps the current index as text, and the later reads convert it
                     ' back with Val.
-                    playpoint.Text = Val(e.RowIndex.ToString)
+                    playpoint.Text = e.RowIndex
 
-                    Dim keys As String() = Split(ListBox7.Items(Val(e.RowIndex.ToString)), "\")
+                    Dim keys As String() = Split(ListBox7.Items(e.RowIndex), "\")
                     songname.Text = Replace(keys(keys.Length - 1), ".mp3", "")
                     ' Playback uses the playlist copy, so it keeps working after ListBox7 is
                     ' refilled.
@@ -224,7 +224,6 @@ Partial Public Class Form1
                     PictureBox4.Image = My.Resources.np
                     PictureBox9.Image = My.Resources.pause_l
                 Else
-                    Dim pname As String = ""
                     ' The trailing "+ 新增歌曲" row opens Form4.
                     Form4.Show()
                 End If

@@ -212,12 +212,6 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer12_Tick(sender As System.Object, e As System.EventArgs) Handles Timer12.Tick
         dtime += 1
-        ' Remaining percent divided by the rate per tick. A progress value of 0 gives Single
-        ' infinity, not an exception. For example, 50 after 10 ticks gives 50 / 5000 = 0.01.
-        Dim spd As Single = (100 - ProgressBar1.Value) / (ProgressBar1.Value / dtime * 1000)
-        Dim spdsec As Single = spd * 1000
-        Dim spdmen As Single = spd * 1000 * 60
-        Dim spdhou As Single = spd * 1000 * 3600
         ' Percent completed per tick. For example, 50 after 10 ticks gives 5.
         Dim spdb As Single = ((ProgressBar1.Value / dtime))
         Dim spdbk As Single = spdb * 1000

@@ -547,7 +547,7 @@ Partial Public Class Form1
         If e.ColumnIndex = 1 Then
 
             Try
-                Dim str1 = ListBox2.Items(Val(e.RowIndex.ToString))
+                Dim str1 = ListBox2.Items(e.RowIndex)
 
 
                 Application.DoEvents()
@@ -557,7 +557,7 @@ Partial Public Class Form1
                 ' reported here.
                 download.DownloadDataAsync(New Uri(Trim(str1)))
 
-                index = e.RowIndex.ToString
+                index = e.RowIndex
 
             Catch ex As Exception
                 MsgBox("無法連接網路.")

@@ -54,8 +54,6 @@ Public Class Form2
     End Sub
     Private Sub OnDownloadProgressChanged(ByVal sender As Object, ByVal e As DownloadProgressChangedEventArgs)
 
-        Dim dsize As Long = e.TotalBytesToReceive
-        Dim dcurrent As Long = e.BytesReceived
         Dim Pcnt As Integer = e.ProgressPercentage
 
         Form1.ProgressBar1.Value = Pcnt
