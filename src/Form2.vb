@@ -69,38 +69,38 @@ Public Class Form2
         If Not e.Error Is Nothing Then
             MsgBox(e.Error.ToString)
         End If
-            If Form1.ListBox5.Items.Count = 0 Then
-                If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成.已完成所有任務.", 3)
-                Form1.Label16.Text = "等待中"
-                Label1.Text = "wait"
-                Timer1.Enabled = True
-                Form1.ProgressBar1.Value = 0
-                Form1.Label20.Text = "0 %"
-                Form1.Label35.Text = "0 KB/S"
-                Form1.Timer12.Enabled = False
-                Form1.dtime = 0
+        If Form1.ListBox5.Items.Count = 0 Then
+            If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成.已完成所有任務.", 3)
+            Form1.Label16.Text = "等待中"
+            Label1.Text = "wait"
+            Timer1.Enabled = True
+            Form1.ProgressBar1.Value = 0
+            Form1.Label20.Text = "0 %"
+            Form1.Label35.Text = "0 KB/S"
+            Form1.Timer12.Enabled = False
+            Form1.dtime = 0
 
-            Else
-                Form1.ProgressBar1.Value = 0
-                Form1.Label20.Text = "0 %"
-                Form1.Label35.Text = "0 KB/S"
-                Form1.Timer12.Enabled = False
-                Form1.dtime = 0
-                Label2.Text = Form1.ListBox5.Items(0)
-                Label1.Text = "start"
-                Label3.Text = Form1.dpath
-                Label4.Text = Form1.ListBox6.Items(0)
+        Else
+            Form1.ProgressBar1.Value = 0
+            Form1.Label20.Text = "0 %"
+            Form1.Label35.Text = "0 KB/S"
+            Form1.Timer12.Enabled = False
+            Form1.dtime = 0
+            Label2.Text = Form1.ListBox5.Items(0)
+            Label1.Text = "start"
+            Label3.Text = Form1.dpath
+            Label4.Text = Form1.ListBox6.Items(0)
 
-                ' Label16 still names the finished song here. The next line replaces it.
-                If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成." & Form1.ListBox6.Items(0) & "開始下載.", 3)
-                Form1.Label16.Text = Form1.ListBox6.Items(0)
-                Form1.ListBox5.Items.Remove(Form1.ListBox5.Items(0))
-                Form1.ListBox6.Items.Remove(Form1.ListBox6.Items(0))
+            ' Label16 still names the finished song here. The next line replaces it.
+            If e.Error Is Nothing Then Form1.flash(Form1.Label16.Text & "下載完成." & Form1.ListBox6.Items(0) & "開始下載.", 3)
+            Form1.Label16.Text = Form1.ListBox6.Items(0)
+            Form1.ListBox5.Items.Remove(Form1.ListBox5.Items(0))
+            Form1.ListBox6.Items.Remove(Form1.ListBox6.Items(0))
 
-                Form1.DataGridView4.Rows.RemoveAt(0)
-                Timer1.Enabled = True
+            Form1.DataGridView4.Rows.RemoveAt(0)
+            Timer1.Enabled = True
 
-            End If
+        End If
 
     End Sub
 
