@@ -145,8 +145,7 @@ Public Class PlaybackTests
         AssertPlaying(1, b, "稻香")
         Assert.That(F.TextBox2.Text, [Is].EqualTo("還記得你說家是唯一的城堡" & vbCrLf & "隨著稻香河流繼續奔跑"))
         Assert.That(F.Label24.Visible, [Is].False)
-        ' The folder has no cover.jpg: the record picture stands in for the cover. (A cover.jpg
-        ' would not show here either: GDI+ cannot open a path with "\", see NOTES.md.)
+        ' The folder has no cover.jpg: the record picture stands in for the cover.
         Assert.That(F.PictureBox8.Image, [Is].Not.Null)
         Assert.That(SamePixels(F.PictureBox8.Image, MP.My.Resources.vinyl_record))
         Assert.That(F.PictureBox4.Image, [Is].Not.SameAs(icon4))
