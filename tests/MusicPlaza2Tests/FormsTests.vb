@@ -21,19 +21,6 @@ Public Class FormsTests
         End Get
     End Property
 
-    ''' <summary>Answers the dialog's next showing: chooses the folder, then presses the button.</summary>
-    Private Shared Sub ChooseFolder(dialog As FolderBrowserDialog, folder As String, button As String)
-        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
-                               If d Is Nothing Then Exit Sub
-                               t.Stop()
-                               dialog.SelectedPath = folder
-                               Startup.Descendants(d).OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
-                           End Sub
-        t.Start()
-    End Sub
-
     ''' <summary>Keeps a settings file as it is now; the returned action puts it back.</summary>
     Private Shared Function Keep(name As String) As Action
         Dim file = IO.Path.Combine(Settings, name)
@@ -83,10 +70,10 @@ Public Class FormsTests
             Startup.Click(F.Label5)
             Dim f7 = MP.My.MyProject.Forms.Form7
             Assert.That(f7.Visible And f7.TextBox1.Text = dpath)
-            ChooseFolder(f7.FolderBrowserDialog1, chosen, "Cancel")
+            Startup.ChooseFolder(f7.FolderBrowserDialog1, chosen, "Cancel")
             Startup.Click(f7.Button1)
             Assert.That(f7.TextBox1.Text, [Is].EqualTo(dpath))
-            ChooseFolder(f7.FolderBrowserDialog1, chosen, "OK")
+            Startup.ChooseFolder(f7.FolderBrowserDialog1, chosen, "OK")
             Startup.Click(f7.Button1)
             Assert.That(f7.TextBox1.Text, [Is].EqualTo(kept))
             Startup.Click(f7.Button2)

@@ -37,14 +37,7 @@ Public Class MyMusicTests
         Assert.That(list, [Is].EqualTo("C:\老歌" & vbCrLf & album.Replace("/", "\")))
         Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "mm-專輯", "+新增資料夾"}))
         ' Cancelling the dialog adds nothing, though it still holds the last folder.
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
-                               If d Is Nothing Then Exit Sub
-                               t.Stop()
-                               Startup.Descendants(d).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.Cancel).PerformClick()
-                           End Sub
-        t.Start()
+        Startup.ChooseFolder(F.FolderBrowserDialog1, album, "Cancel")
         Startup.CellClick(F.DataGridView2, 2)
         Assert.That(IO.File.ReadAllText(IO.Path.Combine(Data, "folder list.txt"), BIG5), [Is].EqualTo(list))
         Assert.That(Rows(F.DataGridView2), [Is].EqualTo({"老歌", "mm-專輯", "+新增資料夾"}))

@@ -148,6 +148,19 @@ Public Class Startup
         Return seen
     End Function
 
+    ''' <summary>Answers the dialog's next showing: chooses the folder, then presses the button.</summary>
+    Public Shared Sub ChooseFolder(dialog As FolderBrowserDialog, folder As String, button As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim d = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                               If d Is Nothing Then Exit Sub
+                               t.Stop()
+                               dialog.SelectedPath = folder
+                               Descendants(d).OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     Public Shared Function Descendants(c As Control) As List(Of Control)
         Dim all As New List(Of Control)
         For Each x As Control In c.Controls
