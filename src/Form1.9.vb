@@ -222,7 +222,7 @@ Partial Public Class Form1
             ' Mid keeps only the first three characters, so 123.456 shows as "123" and 5.25 shows
             ' as "5.2".
             Label35.Text = Mid(spdbk, 1, 3) & " KB/S"
-        ElseIf spdbk >= 1000 Then
+        Else
             Label35.Text = Mid(spdM, 1, 3) & " MB/S"
         End If
     End Sub
